@@ -1,0 +1,25 @@
+namespace IDMObjects {
+	using System.Reflection;
+	using System.Runtime.InteropServices;
+	using System;
+	
+	
+	/// <summary>
+	/// Represents a single Property object.
+	/// </summary>
+	[DefaultMemberAttribute("Value")]
+	[ClassInterface(ClassInterfaceType.None)]
+	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[Guid("996C94A1-47BF-11D0-B200-0020AF398F15")]
+	[ComImport()]
+	public class PropertyClass : IFnPropertyDual, Property {
+		
+		/// <summary>
+		/// Format the value according to the output mask.
+		/// </summary>
+		/// <returns>A string containing the formatted value of the property.</returns>
+		[DispId(7)]
+		[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+		public virtual extern string FormatValue();
+	}
+}
