@@ -237,5 +237,17 @@ namespace IDMObjects
         public virtual extern void VersionDelete(
           [In, MarshalAs(UnmanagedType.BStr)] string bstrVerId,
           [In] idmVersionDeleteOption VersionDeleteOption = idmVersionDeleteOption.idmVersionDeleteDefault);
+
+        /// <summary>
+        /// The document's index properties, as a read-only Properties collection.
+        /// </summary>
+        [DispId(1)]
+        public virtual extern Properties Properties
+        {
+            [DispId(1)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
     }
 }

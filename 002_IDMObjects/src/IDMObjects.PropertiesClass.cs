@@ -19,6 +19,7 @@ namespace IDMObjects {
 		/// <returns>An enumerator for enumerating members of the collection.</returns>
 		[DispId(-4)]
 		[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)]
 		public virtual extern System.Collections.IEnumerator GetEnumerator();
 	}
 }

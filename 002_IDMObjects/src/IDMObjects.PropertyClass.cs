@@ -1,5 +1,6 @@
 namespace IDMObjects {
 	using System.Reflection;
+	using System.Runtime.CompilerServices;
 	using System.Runtime.InteropServices;
 	using System;
 	
@@ -21,5 +22,31 @@ namespace IDMObjects {
 		[DispId(7)]
 		[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
 		public virtual extern string FormatValue();
+		
+		/// <summary>
+		/// The value of the property, the default member, carried as a VARIANT.
+		/// </summary>
+		[DispId(0)]
+		public virtual extern object Value {
+			[DispId(0)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)]
+			get;
+			[DispId(0)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[param: In(), MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)]
+			set;
+		}
+		
+		/// <summary>
+		/// The property name.
+		/// </summary>
+		[DispId(1)]
+		public virtual extern string Name {
+			[DispId(1)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+			get;
+		}
 	}
 }

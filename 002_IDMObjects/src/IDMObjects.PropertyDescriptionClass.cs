@@ -49,6 +49,49 @@ namespace IDMObjects {
 		/// <param name="Option">A constant that describes the state that should be read from the property.</param>
 		/// <returns>Returns a value indicating whether the specified option exists for this property description.</returns>
 		[DispId(10)]
+		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)]
 		public virtual extern System.Boolean GetState([In()] idmPropDescState Option);
+		
+		/// <summary>
+		/// The property name, the default member.
+		/// </summary>
+		[DispId(0)]
+		public virtual extern string Name {
+			[DispId(0)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+			get;
+		}
+		
+		/// <summary>
+		/// The type of the property's values.
+		/// </summary>
+		[DispId(1)]
+		public virtual extern idmTypeID TypeID {
+			[DispId(1)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			get;
+		}
+		
+		/// <summary>
+		/// The longest value the property accepts.
+		/// </summary>
+		[DispId(2)]
+		public virtual extern int Size {
+			[DispId(2)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			get;
+		}
+		
+		/// <summary>
+		/// The values a choice property can take.
+		/// </summary>
+		[DispId(3)]
+		public virtual extern Choices Choices {
+			[DispId(3)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[return: MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+			get;
+		}
 	}
 }

@@ -170,6 +170,26 @@ namespace IDMObjects
 		Property GetExtendedProperty([In, MarshalAs(UnmanagedType.Struct)] object propID);
 		[DispId(10)]
 		bool GetState([In] idmPropDescState Option);
+		/// <summary>
+		/// Name is the default member (DispId 0). TypeID says how Value is typed, Size is the
+		/// longest value allowed, and Choices lists the values a choice property takes.
+		/// </summary>
+		[DispId(0)]
+		string Name
+		{
+			[return: MarshalAs(UnmanagedType.BStr)]
+			get;
+		}
+		[DispId(1)]
+		idmTypeID TypeID { get; }
+		[DispId(2)]
+		int Size { get; }
+		[DispId(3)]
+		Choices Choices
+		{
+			[return: MarshalAs(UnmanagedType.Interface)]
+			get;
+		}
 	}
 
 	[ComImport]
@@ -259,6 +279,23 @@ namespace IDMObjects
 		[DispId(7)]
 		[return: MarshalAs(UnmanagedType.BStr)]
 		string FormatValue();
+		/// <summary>
+		/// Value is the default member (DispId 0) and is carried as a VARIANT.
+		/// </summary>
+		[DispId(0)]
+		object Value
+		{
+			[return: MarshalAs(UnmanagedType.Struct)]
+			get;
+			[param: In, MarshalAs(UnmanagedType.Struct)]
+			set;
+		}
+		[DispId(1)]
+		string Name
+		{
+			[return: MarshalAs(UnmanagedType.BStr)]
+			get;
+		}
 	}
 
 	[ComImport]
@@ -402,6 +439,18 @@ namespace IDMObjects
 				 [Optional, MarshalAs(UnmanagedType.Struct)] object after);
 		[DispId(4)]
 		void Remove([MarshalAs(UnmanagedType.Struct)] object Index);
+		/// <summary>
+		/// DispId 0 makes Item the default member, so VB can write set(i). Positions run from 1 to
+		/// Count.
+		/// </summary>
+		[DispId(0)]
+		object this[[In, MarshalAs(UnmanagedType.Struct)] object Index]
+		{
+			[return: MarshalAs(UnmanagedType.IDispatch)]
+			get;
+		}
+		[DispId(1)]
+		int Count { get; }
 	}
 
 	[ComImport]

@@ -169,5 +169,16 @@ namespace IDMObjects {
         [DispId(67)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void VersionDelete([In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string bstrVerId, [In()] [Optional()] [DefaultParameterValue(idmVersionDeleteOption.idmVersionDeleteDefault)] idmVersionDeleteOption VersionDeleteOption);
+        
+        /// <summary>
+        /// The document's index properties, as a read-only Properties collection.
+        /// </summary>
+        [DispId(1)]
+        Properties Properties {
+            [DispId(1)]
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+            [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+            get;
+        }
     }
 }

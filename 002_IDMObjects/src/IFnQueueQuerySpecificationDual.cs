@@ -24,6 +24,6 @@ namespace IDMObjects
         int Count();
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(0x13), MethodImpl(MethodImplOptions.InternalCall)]
-        QueueEntries Fetch(idmQueueDeleteOpt DeleteFlags = idmQueueDeleteOpt.idmDeleteNone, [Optional, DefaultParameterValue(1)] int MaxResults, [Optional, DefaultParameterValue(true)] bool SetBusy);
+        QueueEntries Fetch([Optional, DefaultParameterValue(idmQueueDeleteOpt.idmDeleteNone)] idmQueueDeleteOpt DeleteFlags, [Optional, DefaultParameterValue(1)] int MaxResults, [Optional, DefaultParameterValue(true)] bool SetBusy);
     }
 }

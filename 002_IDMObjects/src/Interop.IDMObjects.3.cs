@@ -136,6 +136,21 @@ namespace IDMObjects
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern ObjectSet FilterSubFolders([In][MarshalAs(UnmanagedType.Struct)] object FolderSpecification, [In] idmFolderStatus Option = idmFolderStatus.idmFolderStatusBoth);
+		/// <summary>
+		/// The folder name, read and written as a BSTR.
+		/// </summary>
+		[DispId(1)]
+		public virtual extern string Name
+		{
+			[DispId(1)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[return: MarshalAs(UnmanagedType.BStr)]
+			get;
+			[DispId(1)]
+			[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+			[param: In][param: MarshalAs(UnmanagedType.BStr)]
+			set;
+		}
 	}
 
 	/// <summary>

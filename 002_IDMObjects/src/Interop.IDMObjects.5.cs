@@ -224,6 +224,18 @@ namespace IDMObjects
         [DispId(51)]
         [return: MarshalAsAttribute(UnmanagedType.Interface)]
         ObjectSet FilterSubFolders([In()] [MarshalAsAttribute(UnmanagedType.Struct)] object FolderSpecification, [In()] idmFolderStatus Option = idmFolderStatus.idmFolderStatusBoth);
+        
+        /// <summary>
+        /// The folder name, read and written as a BSTR.
+        /// </summary>
+        [DispId(1)]
+        string Name
+        {
+            [return: MarshalAsAttribute(UnmanagedType.BStr)]
+            get;
+            [param: In(), MarshalAsAttribute(UnmanagedType.BStr)]
+            set;
+        }
     }
     
     /// <summary>

@@ -361,5 +361,16 @@ namespace IDMObjects
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(11)]
         bool Remove([MarshalAs(UnmanagedType.IUnknown), In] object pIUnk);
+        
+        /// <summary>
+        /// The libraries of the neighborhood, as an ObjectSet of Library.
+        /// </summary>
+        [DispId(1)]
+        ObjectSet Libraries
+        {
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(1)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
     }
 }

@@ -352,6 +352,17 @@ namespace IDMObjects
         [global::System.Runtime.InteropServices.DispId(11)]
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public extern virtual bool Remove([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.IUnknown)] [global::System.Runtime.InteropServices.In] object pIUnk);
+        /// <summary>
+        /// Read-only ObjectSet of Library, one per library the neighborhood knows.
+        /// </summary>
+        [global::System.Runtime.InteropServices.DispId(1)]
+        public extern virtual ObjectSet Libraries
+        {
+            [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
+            [global::System.Runtime.InteropServices.DispId(1)]
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+            get;
+        }
     }
 
     /// <summary>
@@ -380,6 +391,24 @@ namespace IDMObjects
         [global::System.Runtime.InteropServices.DispId(4)]
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public extern virtual void Remove([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        /// <summary>
+        /// The default member (DispId 0). Positions count from 1 to Count.
+        /// </summary>
+        [global::System.Runtime.InteropServices.DispId(0)]
+        public extern virtual object this[[global::System.Runtime.InteropServices.In] [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object Index]
+        {
+            [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.IDispatch)]
+            [global::System.Runtime.InteropServices.DispId(0)]
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+            get;
+        }
+        [global::System.Runtime.InteropServices.DispId(1)]
+        public extern virtual int Count
+        {
+            [global::System.Runtime.InteropServices.DispId(1)]
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+            get;
+        }
     }
 
     /// <summary>

@@ -228,5 +228,32 @@ namespace IDMObjects {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(84)]
         public virtual extern void VersionDelete([In, MarshalAs(UnmanagedType.BStr)] string bstrDocObj, [In, MarshalAs(UnmanagedType.BStr)] string bstrVerId, [In] idmVersionDeleteOption VersionDeleteOption = idmVersionDeleteOption.idmVersionDeleteDefault);
+        
+        /// <summary>
+        /// Name, ActiveUser and SystemType are read-only properties. Their ids sit below the 50 to 84
+        /// used by the methods above.
+        /// </summary>
+        [DispId(1)]
+        public virtual extern string Name {
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+            [DispId(1)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+        }
+        
+        [DispId(2)]
+        public virtual extern User ActiveUser {
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+            [DispId(2)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
+        
+        [DispId(3)]
+        public virtual extern idmSysTypeOptions SystemType {
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+            [DispId(3)]
+            get;
+        }
     }
 }

@@ -21,7 +21,7 @@ namespace IDMObjects
 		/// </summary>
 		[DispId(50)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void Save([In, Optional, DefaultParameterValue(idmStoredSearchSaveOptions.idmStoredSearchSaveDefaults)] idmStoredSearchSaveOptions SaveOptions, [In, Optional, DefaultParameterValue(""), MarshalAs(UnmanagedType.BStr)] string NewDisplayerTypeLibName);
+		public virtual extern void Save([In, Optional, DefaultParameterValue(idmStoredSearchSaveOptions.idmStoredSearchSaveCriterion | idmStoredSearchSaveOptions.idmStoredSearchSaveProperties)] idmStoredSearchSaveOptions SaveOptions, [In, Optional, DefaultParameterValue(""), MarshalAs(UnmanagedType.BStr)] string NewDisplayerTypeLibName);
 		
 		/// <summary>
 		/// With no options given, SaveNew runs without UI.
@@ -57,7 +57,7 @@ namespace IDMObjects
 
 		[DispId(59)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void Refresh([In, Optional, DefaultParameterValue(idmStoredSearchRefreshOptions.idmStoredSearchRefreshAll)] idmStoredSearchRefreshOptions refreshSelector);
+		public virtual extern void Refresh([In, Optional, DefaultParameterValue(idmStoredSearchRefreshOptions.idmStoredSearchRefreshCriterion | idmStoredSearchRefreshOptions.idmStoredSearchRefreshProperties)] idmStoredSearchRefreshOptions refreshSelector);
 		
 		/// <summary>
 		/// This is a hidden form without the ObjectSet argument that DoCommand at id 69 adds.

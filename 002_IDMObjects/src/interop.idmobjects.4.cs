@@ -16,7 +16,7 @@ namespace IDMObjects
     public interface ICoFnStoredSearch : IFnGenericObject
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(50)]
-        void Save([In] idmStoredSearchSaveOptions SaveOptions = idmStoredSearchSaveOptions.idmStoredSearchSaveUpdateAndUI, [In, MarshalAs(UnmanagedType.BStr)] string NewDisplayerTypeLibName = "");
+        void Save([In] idmStoredSearchSaveOptions SaveOptions = idmStoredSearchSaveOptions.idmStoredSearchSaveCriterion | idmStoredSearchSaveOptions.idmStoredSearchSaveProperties, [In, MarshalAs(UnmanagedType.BStr)] string NewDisplayerTypeLibName = "");
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x33)]
         void SaveNew([In] idmStoredSearchSaveNewOptions SaveOptions = idmStoredSearchSaveNewOptions.idmStoredSearchSaveNewNoUI, [In, MarshalAs(UnmanagedType.BStr)] string NewDisplayerTypeLibName = "");
         /// <summary>

@@ -62,7 +62,7 @@ Public Class Connector
 
         For Each oLibrary In oNeighborhood.Libraries
             If oLibrary.Name = domain Then
-                Dim isLogin As Boolean = oLibrary.GetState(idmLibraryState.idmLS_LOGGEDON)
+                Dim isLogin As Boolean = oLibrary.GetState(idmLibraryState.idmLibraryLoggedOn)
                 If isLogin Then
                     oLibrary.Logoff()
                     System.Threading.Thread.Sleep(100)
@@ -180,7 +180,7 @@ Public Class Connector
 
             For Each oLibrary In m_oNeighborhood.Libraries
                 If oLibrary.Name = strDomain Then
-                    bLogin = oLibrary.GetState(idmLibraryState.idmLS_LOGGEDON)
+                    bLogin = oLibrary.GetState(idmLibraryState.idmLibraryLoggedOn)
                     If bLogin = False Then
                         bLogin = oLibrary.Logon(m_strUserName, m_strPassword) 'if it's alread login, will not login again.
                     End If
@@ -234,7 +234,7 @@ Public Class Connector
         Dim bLogged As Boolean = False
         Dim oLibrary As Library = Nothing
         For Each oLibrary In m_oNeighborhood.Libraries
-            bLogged = oLibrary.GetState(idmLibraryState.idmLS_LOGGEDON)
+            bLogged = oLibrary.GetState(idmLibraryState.idmLibraryLoggedOn)
             If bLogged Then
                 If (bReleaseTime) Then
                     If (oLibrary.Name <> m_strDomain) Then
@@ -289,7 +289,7 @@ Public Class Connector
 
         'Use ImageServices account to try to get classes. If ok, then good.
         Try
-            oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmOT_DOCUMENT, idmLibraryFilterClass.idmLFC_NONE)
+            oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
         Catch
             bGoodLibrary = False
         End Try
@@ -380,14 +380,14 @@ Public Class Connector
     ''' sets it to Nothing.
     ''' </summary>
     Private Sub GetClasses(Optional ByVal bFilterClassAllowsInstance As Boolean = False)
-        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLS_LOGGEDON) Then
+        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
             Try
                 If bFilterClassAllowsInstance Then
                     'ClassAllowsInstance should be used when getting values in importprofile window, supposed to return classes that was created in Quavoza.
-                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmOT_DOCUMENT, idmLibraryFilterClass.idmLFC_ALLOWSINSTANCE), IDMObjects.ObjectSet)
+                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance), IDMObjects.ObjectSet)
                 Else
                     'Normally when user try to contribute file, no one class has been create in Quavoza before. It should be returned class which was just created in ImageServices. 
-                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmOT_DOCUMENT, idmLibraryFilterClass.idmLFC_NONE), IDMObjects.ObjectSet)
+                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll), IDMObjects.ObjectSet)
 
                 End If
             Catch ex As Exception
@@ -401,9 +401,9 @@ Public Class Connector
     ''' </summary>
     Public Function GetDocumentClasses(Optional ByVal bFilterClassAllowsInstance As Boolean = False) As List(Of IBackendObjectClass) Implements Galtarix.ImageServices.ConnectorInterface.IConnector.GetDocumentClasses
         Dim aClassList As New List(Of Galtarix.ImageServices.ConnectorInterface.IBackendObjectClass)
-        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLS_LOGGEDON) Then
+        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
             'Get the classes from getclass.
-            GetClasses(False)
+            GetClasses(bFilterClassAllowsInstance)
             For Each oClassDescription As IDMObjects.ClassDescription In m_oClasses
                 Dim oBackendClass As IBackendObjectClass = New BackendObjectClass(oClassDescription.Name)
                 aClassList.Add(oBackendClass)
@@ -454,10 +454,10 @@ Public Class Connector
 
         oProperty = Nothing
         For Each oProperty In oProperties
-            If (oProperty.GetState(idmPropDescState.idmPDS_SYSMANAGED)) Then Continue For 'Skips the system property
+            If (oProperty.GetState(idmPropDescState.idmPropReadOnly)) Then Continue For 'Skips the system property
 
             oPropClass = New BackendPropertyClass(oProperty.Name, oProperty.TypeID, False)
-            If oProperty.GetState(idmPropDescState.idmPDS_REQUIRED) Then oPropClass.IsRequired = True
+            If oProperty.GetState(idmPropDescState.idmPropRequired) Then oPropClass.IsRequired = True
             aPropertyClass.Add(oPropClass)
         Next
 
@@ -481,7 +481,7 @@ Public Class Connector
         m_oNeighborhood = New Neighborhood
         Dim oLib As Library = Nothing
         For Each oLib In m_oNeighborhood.Libraries
-            If oLib.SystemType = idmSysTypeOptions.idmSTO_OBJECTSTORE Then
+            If oLib.SystemType = idmSysTypeOptions.idmSysTypeIS Then
                 domainList.Add(oLib.Name)
             End If
             If Not oLib Is Nothing Then
@@ -532,7 +532,7 @@ Public Class Connector
         If Not oIBackend Is Nothing Then
             ' Update rights are checked only for a folder that already exists. For a new folder, a
             ' failed creation is reported as access denied.
-            If Not m_oGoLibrary.GetState(idmLibraryState.idmLS_UPDATE) Then
+            If Not m_oGoLibrary.GetState(idmLibraryState.idmLibraryCanAddRootLevelFolders) Then
                 'Raise an error
                 Throw New FolderAccessDeniedException(String.Format(My.Resources.RES_ERR_FOLDERACCESSDENIED, folderpath), folderpath, String.Empty)
 
@@ -670,7 +670,7 @@ Public Class Connector
 
         If oIDMFolder Is Nothing Then
             'Find in ImageServices.  Change "/" to "<root folder name here>" if necessary.
-            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", IDMObjects.idmFolderStatus.idmFS_VISIBLE)
+            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", IDMObjects.idmFolderStatus.idmFolderStatusActive)
             ' The ObjectSet is indexed from 1.
             For i As Integer = 1 To oFolders.Count
                 oIDMFolder = CType(oFolders(i), IDMObjects.Folder)
@@ -703,7 +703,7 @@ Public Class Connector
 
         If oIDMFolder Is Nothing Then
             'Find in ImageServices
-            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", idmFolderStatus.idmFS_VISIBLE)
+            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", idmFolderStatus.idmFolderStatusActive)
             For i As Integer = 1 To oFolders.Count
                 oIDMFolder = CType(oFolders(i), IDMObjects.Folder)
                 If folderpath.ToUpper() = oIDMFolder.Name Then
@@ -724,7 +724,7 @@ Public Class Connector
     Private Function CreateFolder(folderpath As String) As Galtarix.ImageServices.ConnectorInterface.IBackendFolder
         Dim oFolder As IBackendFolder = Nothing
         Dim oIDMFolder As IDMObjects.Folder
-        oIDMFolder = CType(m_oGoLibrary.CreateObject(idmObjectType.idmOT_FOLDER, String.Empty), IDMObjects.Folder)
+        oIDMFolder = CType(m_oGoLibrary.CreateObject(idmObjectType.idmObjTypeFolder, String.Empty), IDMObjects.Folder)
         ' The name is stored upper-case so the upper-cased lookup in FindFolder and GetIDMFolder
         ' finds it.
         oIDMFolder.Name = folderpath.ToUpper()
@@ -766,7 +766,7 @@ Public Class Connector
 
         ' The document object is created before its class is checked. A class-not-found or
         ' access-denied exception below leaves this object assigned to the ByRef argument.
-        oIDMDocument = DirectCast(m_oGoLibrary.CreateObject(idmObjectType.idmOT_DOCUMENT, strDocClassValue), Document)
+        oIDMDocument = DirectCast(m_oGoLibrary.CreateObject(idmObjectType.idmObjTypeDocument, strDocClassValue), Document)
 
         If oIDMDocument Is Nothing Then
             Throw New CreateDocumentException(My.Resources.RES_ERR_QUAVOZADOCFAILEDCREATE, String.Empty, String.Empty)
@@ -777,7 +777,7 @@ Public Class Connector
         Dim ClassDes As IDMObjects.ClassDescription = Nothing
 
         'FilterClassAllowsInstance will return classes that was created in Quavoza.
-        m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmOT_DOCUMENT, idmLibraryFilterClass.idmLFC_ALLOWSINSTANCE)
+        m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
         For Each ClassDes In m_oClasses
             If ClassDes.Name = strDocClassValue Then
                 oClass = ClassDes
@@ -790,7 +790,7 @@ Public Class Connector
         Next
         If (oClass Is Nothing) Then
             'FilterClassNone will return classes that was created in Quavoza and it just created in ImageServices. This class might not already exists in Quavoza.
-            m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmOT_DOCUMENT, idmLibraryFilterClass.idmLFC_NONE)
+            m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
             For Each ClassDes In m_oClasses
                 If ClassDes.Name = strDocClassValue Then
                     oClass = ClassDes
@@ -824,7 +824,7 @@ Public Class Connector
 
                     For Each oPropClass In oDocument.MetaData
                         If oPropClass.Name = oProperty.Name Then
-                            If oProperty.GetState(idmPropDescState.idmPDS_REQUIRED) Then
+                            If oProperty.GetState(idmPropDescState.idmPropRequired) Then
                                 ' The required check runs before the empty-value skip below, so an
                                 ' empty value fails only for a required property. An empty
                                 ' optional value leaves the property unset.
@@ -845,7 +845,7 @@ Public Class Connector
                         dataType = DBNull.Value
                         Select Case (oProperty.TypeID)
 
-                            Case idmTypeID.idmTID_TIME
+                            Case idmTypeID.idmTypeDate
                                 Try
                                     '"16711445.0" convert to datetype '20130401'
                                     If IsNumeric(oPropClass.Value) Then
@@ -878,7 +878,7 @@ Public Class Connector
                                 End Try
 
 
-                            Case idmTypeID.idmTID_NUMERIC
+                            Case idmTypeID.idmTypeDouble
                                 Try
                                     ' CDbl parses with the current culture, and text it cannot
                                     ' parse becomes ConversionException.
@@ -889,7 +889,7 @@ Public Class Connector
 
                                 End Try
 
-                            Case idmTypeID.idmTID_STRING
+                            Case idmTypeID.idmTypeString
 
                                 ' A value exactly Size characters long is accepted.
                                 If oPropClass.Value.Length > oProperty.Size Then
@@ -898,7 +898,7 @@ Public Class Connector
 
                                 End If
                                 dataType = oPropClass.Value
-                            Case idmTypeID.idmTID_OPTION_LETTER
+                            Case idmTypeID.idmTypeCharacter
                                 Dim bfound As Boolean = False
                                 'list 1
                                 If oPropClass.Value.Length = 1 Then
@@ -952,7 +952,7 @@ Public Class Connector
                                 ' optional property is marked found, and a required one is not,
                                 ' but the flag is not read afterwards.
                                 If (bfound = False) Then
-                                    If Not oProperty.GetState(idmPropDescState.idmPDS_REQUIRED) Then
+                                    If Not oProperty.GetState(idmPropDescState.idmPropRequired) Then
                                         dataType = DBNull.Value
                                         bfound = True
                                     End If
@@ -1013,7 +1013,7 @@ Public Class Connector
                 If (m_oGoLibrary.GetState(CType(5, idmLibraryState)) = False) Then
                     Throw New AccessDeniedException(String.Format(My.Resources.RES_ERR_ReleaseInsufficientUserPerms, m_strUserName), String.Empty, String.Empty)
                 Else
-                    oDocument.SaveNew(vFilePaths, idmSaveNewOptions.idmSNO_CHECK_OUT_AFTER_SAVE)
+                    oDocument.SaveNew(vFilePaths, idmSaveNewOptions.idmDocSaveNewKeep)
                     Exit For
                 End If
 
@@ -1055,7 +1055,7 @@ Public Class Connector
                 ' The folder-access check is also inside the Try. A folder without update rights
                 ' is retried five times and then reported as ReleaseException carrying the
                 ' access-denied message.
-                If oIDMFolder.GetState(idmFolderState.idmFS_UPDATE) = False Then
+                If oIDMFolder.GetState(idmFolderState.idmFolderCanFileIn) = False Then
                     Throw New FolderAccessDeniedException(String.Format(My.Resources.RES_ERR_FOLDERACCESSDENIED, oFolder.Name), oFolder.Name, String.Empty)
                 End If
                 oIDMFolder.File(oDocument)
