@@ -42,7 +42,7 @@ Public Class KfxReleaseScript
 
     ' Variables
     Private m_bAlreadyAttemptedLogin As Boolean
-    Private m_oRelease As Galtarix.ImageServices.Export.Com.Release
+    Private m_oRelease As Galtarix.ImageServices.Export.Release
     Private m_oReleaseDataAdapter As Galtarix.TAPCommon.TAPLib.ReleaseDataAdapter
     Private oCacheLogin As CacheLogin
 
