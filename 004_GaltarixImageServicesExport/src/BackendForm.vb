@@ -124,7 +124,7 @@ Public Class BackendForm
         ' by Name.
         m_oSetupForm.DocumentClassBindingSource.DataSource = Nothing
         Dim bindingSource = From documentclass In backendObjectClass.OrderBy(Function(b) b.Name)
-        m_oSetupForm.DocumentClassBindingSource.DataSource = bindingSource
+        m_oSetupForm.DocumentClassBindingSource.DataSource = bindingSource.ToList()
     End Sub
 
     Public Sub RemoveAllDocumentTapLink()

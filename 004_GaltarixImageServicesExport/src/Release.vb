@@ -146,7 +146,7 @@ Public Class Release
 	Private Function TryToLoginAgain(ByRef oCacheLogin As CacheLogin, Optional ByVal innerEx As Exception = Nothing) As Boolean
 
 		' Don't allow this batch distribution to proceed without proper login because running unauthenticated probably won't have sufficient privileges
-		If Not Environment.UserInteractive Then
+		If Not (Environment.UserInteractive OrElse Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY"))) Then
 			GetLoginErrorDetails(innerEx)
 			Return False
 		End If

@@ -20,6 +20,7 @@ Public Class SetupForm
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        cboDocumentClass.BindingContext = Me.BindingContext
 
         ' Add any initialization after the InitializeComponent() call.
         Me.m_oSetup = setup
@@ -111,6 +112,7 @@ Public Class SetupForm
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         m_bIsOKbuttonClicked = True
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

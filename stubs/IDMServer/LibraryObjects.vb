@@ -132,7 +132,6 @@ Friend Class ISLibrary
     End Function
 
     Public Overrides Function FilterClassDescriptions(ObjType As idmObjectType, Optional Options As idmLibraryFilterClass = idmLibraryFilterClass.idmFilterClassAll) As ObjectSet
-        IDMServer.RequireSession(m_strName)
         If ObjType <> idmObjectType.idmObjTypeDocument Then Throw New NotSupportedException("Only document classes are kept.")
         Return New ISObjectSet(IDMServer.Library(m_strName).Elements("class").
             Where(Function(c) Options <> idmLibraryFilterClass.idmFilterClassAllowsInstance OrElse IDMServer.Flag(c, "allowsInstance", True)).
