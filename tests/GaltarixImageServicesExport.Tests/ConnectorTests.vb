@@ -117,8 +117,10 @@ Public Class ConnectorTests
 
 #Region "Document classes"
     <Fact>
-    Public Sub GetDocumentClasses_ListsTheLibrarysClasses()
-        Assert.Equal(New String() {"Invoice", "Archive"}, Connected().GetDocumentClasses().Select(Function(c) c.Name))
+    Public Sub GetDocumentClasses_ListsTheLibrarysClassesOrThoseThatAllowInstances()
+        Dim oConnector = Connected()
+        Assert.Equal(New String() {"Invoice", "Archive"}, oConnector.GetDocumentClasses().Select(Function(c) c.Name))
+        Assert.Equal(New String() {"Invoice"}, oConnector.GetDocumentClasses(True).Select(Function(c) c.Name))
     End Sub
 
     <Fact>
