@@ -59,7 +59,7 @@ Namespace TAPLib
             Log(message, CType(severity, Severity), showMessage, level)
         End Sub
 
-        ''' <summary>Writes the line; with showMessage it also shows the message in a message box (interactive sessions only).</summary>
+        ''' <summary>Writes the line; with showMessage it also shows the message in a message box.</summary>
         Private Shared Sub Write(message As String, severity As String, showMessage As Boolean, level As TraceLevel)
             Dim line As String = String.Format("{0:yyyy-MM-dd HH:mm:ss.fff} {1} {2}[{3}] {4}", Date.Now, level, severity, s_scriptName, message)
             SyncLock s_lock
@@ -69,7 +69,7 @@ Namespace TAPLib
                 Catch ex As UnauthorizedAccessException
                 End Try
             End SyncLock
-            If showMessage AndAlso Environment.UserInteractive Then
+            If showMessage Then
                 Dim icon As MessageBoxIcon = If(level = TraceLevel.Info, MessageBoxIcon.Information,
                                                 If(level = TraceLevel.WRN, MessageBoxIcon.Warning, MessageBoxIcon.Error))
                 MessageBox.Show(message, s_scriptName, MessageBoxButtons.OK, icon)
