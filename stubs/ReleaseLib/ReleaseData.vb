@@ -92,8 +92,8 @@ Public Class ReleaseData
 
     Public ReadOnly Property ImageFiles As ImageFiles Implements IReleaseData.ImageFiles
     Public ReadOnly Property UniqueDocumentID As Integer Implements IReleaseData.UniqueDocumentID
-    ''' <summary>Set by the host: nonzero names the copied files after their originals.</summary>
-    Public Property UseOriginalFileNames As Integer Implements IReleaseData.UseOriginalFileNames
+    ''' <summary>Nonzero names the copied files after their originals; this host keeps 0.</summary>
+    Public ReadOnly Property UseOriginalFileNames As Integer Implements IReleaseData.UseOriginalFileNames
     ''' <summary>What the script sent with SendMessage, for the host to show.</summary>
     Public ReadOnly Property Messages As New List(Of String)
 

@@ -20,7 +20,6 @@ End Enum
 
 Public Enum KfxLinkSourceType
     KFX_REL_INDEXFIELD = 0
-    KFX_REL_BATCHFIELD = 1
 End Enum
 
 Public Interface ILink
