@@ -31,6 +31,16 @@ Public Class BaseForm
         hlpevent.Handled = True
     End Sub
 
+    ''' <summary>
+    ''' F1 opens the page here too, where the platform raises no HelpRequested for it. The key is
+    ''' marked handled, so a HelpRequested that does come doesn't open the page a second time.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData <> Keys.F1 Then Return MyBase.ProcessCmdKey(msg, keyData)
+        ShowHelp()
+        Return True
+    End Function
+
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     ''' This method opens the help file at the

@@ -102,6 +102,15 @@ Public Class DialogDriver
         Find(Of Button)(f, name).PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Presses a key in this control as the message loop hands a key press on. (SendKeys reaches no
+    ''' control under Xvfb: without a window manager no window is active.)
+    ''' </summary>
+    Public Shared Sub Press(f As Form, name As String, key As Keys)
+        Dim oControl = Find(Of Control)(f, name)
+        oControl.PreProcessControlMessage(Message.Create(oControl.Handle, &H100, New IntPtr(key), IntPtr.Zero))
+    End Sub
+
     ''' <summary>Fills the login dialog and clicks OK.</summary>
     Public Shared Sub LogIn(f As Form, library As String, user As String, password As String, Optional promptAtRelease As Boolean = False)
         Pick(f, "cboDomain", library)

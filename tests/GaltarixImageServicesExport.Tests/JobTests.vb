@@ -268,4 +268,36 @@ Public Class JobTests
         Assert.Equal(2, StoredDocuments().Length)
     End Sub
 
+    ''' <summary>The viewer named in MONO_HELP_VIEWER notes each page path that Mono hands it.</summary>
+    <Fact>
+    Public Sub Help_F1InLoginDialogAndHelpButtonOnATab_HandTheirPagesToTheViewer()
+        Dim strPages = Path.Combine(m_strWork, "pages.txt")
+        Dim strViewer = Path.Combine(m_strWork, "viewer.sh")
+        File.WriteAllText(strViewer, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & strPages & """" & vbLf)
+        Process.Start("chmod", "+x " & strViewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", strViewer)
+        Dim oDialogs = New D().
+            Expect("LoginForm", Sub(f)
+                                    D.Press(f, "txtUsername", Keys.F1)
+                                    D.LogIn(f, "ISLIB1", "scan", "scan123")
+                                End Sub).
+            Expect("SetupForm", Sub(f)
+                                    D.Find(Of TabControl)(f, "SetupTabControl").SelectedIndex = 2
+                                    D.Click(f, "btnHelp")
+                                    D.Click(f, "btnCancel")
+                                End Sub)
+        Try
+            oDialogs.Run(Function() SetupScript().RunUI())
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+
+        Dim deadline = Date.Now.AddSeconds(10)
+        While (Not File.Exists(strPages) OrElse File.ReadAllLines(strPages).Length < 2) AndAlso Date.Now < deadline
+            Thread.Sleep(50)
+        End While
+        Assert.Equal({"t_logginginquavozaimageservicesconnector.html", "c_imagesettingstab.html"}.Select(Function(n) "/Help/QuavoZa_ImageServices/QuavoZa_ImageServices_help/" & n).OrderBy(Function(p) p),
+                     File.ReadAllLines(strPages).Select(Function(p) p.Substring(p.IndexOf("/Help/"))).OrderBy(Function(p) p))
+    End Sub
+
 End Class
