@@ -55,12 +55,13 @@ Namespace TAPControls
 
         Public Event RowTextChanged(row As TAPLinksRow)
 
-        Private ReadOnly m_table As New TableLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .ColumnCount = 2}
+        Private ReadOnly m_table As New TableLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .ColumnCount = 2}
         Private ReadOnly m_destinationHeading As New Label With {.AutoSize = True}
         Private ReadOnly m_sourceHeading As New Label With {.AutoSize = True}
         Private m_choices As String() = {}
 
         Public Sub New()
+            AutoScroll = True
             m_table.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 40))
             m_table.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 60))
             Controls.Add(m_table)
@@ -142,7 +143,7 @@ Namespace TAPControls
         Public Sub SetLinkFocus(destinationID As String)
             Dim row As TAPLinksRow = Rows.FirstOrDefault(Function(x) x.Destination.ID = destinationID)
             If row Is Nothing Then Return
-            m_table.ScrollControlIntoView(row.Source)
+            ScrollControlIntoView(row.Source)
             row.Source.Focus()
             row.Source.SelectAll()
         End Sub
