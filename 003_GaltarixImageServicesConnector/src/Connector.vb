@@ -187,12 +187,12 @@ Public Class Connector
                     ' This must be assigned before IsGoodLibrary, which reads it and sets it to
                     ' Nothing on failure.
                     m_oGoLibrary = oLibrary
+                    If Not bLogin Then
+                        Throw New AuthenticationException(My.Resources.RES_ERR_QUAVOZALOGINFAILED, String.Empty, String.Empty)
+                    End If
 
                     If Me.IsGoodLibrary() = False Then
                         Throw New AuthenticationException("Not good library: " & My.Resources.RES_ERR_OtherISServerKeeping, String.Empty, String.Empty)
-                    End If
-                    If Not bLogin Then
-                        Throw New AuthenticationException(My.Resources.RES_ERR_QUAVOZALOGINFAILED, String.Empty, String.Empty)
                     End If
                     Exit For
                 Else
@@ -397,13 +397,15 @@ Public Class Connector
     End Sub
 
     ''' <summary>
-    ''' Returns an empty list when there is no logged-on library.
+    ''' Returns an empty list when there is no logged-on library or the listing fails.
     ''' </summary>
     Public Function GetDocumentClasses(Optional ByVal bFilterClassAllowsInstance As Boolean = False) As List(Of IBackendObjectClass) Implements Galtarix.ImageServices.ConnectorInterface.IConnector.GetDocumentClasses
         Dim aClassList As New List(Of Galtarix.ImageServices.ConnectorInterface.IBackendObjectClass)
         If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
             'Get the classes from getclass.
             GetClasses(bFilterClassAllowsInstance)
+            ' A listing that failed leaves m_oClasses Nothing, and the list stays empty.
+            If m_oClasses Is Nothing Then Return aClassList
             For Each oClassDescription As IDMObjects.ClassDescription In m_oClasses
                 Dim oBackendClass As IBackendObjectClass = New BackendObjectClass(oClassDescription.Name)
                 aClassList.Add(oBackendClass)
@@ -563,8 +565,8 @@ Public Class Connector
 
         Dim bfirst As Boolean = True
         Dim oDocument As IDMObjects.Document = Nothing
-        ' The array starts with one empty slot. If there is no image part outside multi-doc mode,
-        ' SaveDoc receives a single element that is Nothing.
+        ' The array starts with one empty slot. Outside multi-doc mode the main document is saved
+        ' only when there is at least one image part; bfirst is False once it is saved.
         Dim aFilePath(0) As String
         Dim iPageIndex As Integer = 0
         Dim oIDMDocuments As New List(Of IDMObjects.Document)
@@ -599,14 +601,15 @@ Public Class Connector
             End If
         Next
 
-        If Not bIsMultiDoc Then
+        If Not bIsMultiDoc AndAlso iPageIndex > 0 Then
             SaveDoc(oDocument, aFilePath)
+            bfirst = False
         End If
 
 
-        If Not oDocument Is Nothing Then
+        If Not oDocument Is Nothing AndAlso Not bfirst Then
             ' SaveDoc saves with check-out-after-save. This Save and the filing below run on the
-            ' main document first, then on each attachment in part order.
+            ' main document first, if it has pages, then on each attachment in part order.
             oDocument.Save()
             If Not oFolder Is Nothing Then
                 FileInFolder(oFolder, oDocument)
@@ -847,28 +850,28 @@ Public Class Connector
 
                             Case idmTypeID.idmTypeDate
                                 Try
-                                    '"16711445.0" convert to datetype '20130401'
+                                    ' A number is a day count from 1899-12-30 (OLE Automation
+                                    ' date): "41365" is 2013-04-01.
                                     If IsNumeric(oPropClass.Value) Then
                                         Dim convertedDate As Date
                                         dataType = CDec(oPropClass.Value)
-                                        ' The value is turned to text with CStr, which uses the
-                                        ' current culture, then parsed back with the short date
-                                        ' pattern "d" of the current UI culture. A value that
-                                        ' keeps a time of day does not match "d".
-                                        Dim convertString As Boolean = Date.TryParseExact(CStr(CDate(dataType)), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
+                                        ' The date is written with the short date pattern "d" of
+                                        ' the current UI culture and parsed back with it, which
+                                        ' keeps the day and drops a time of day.
+                                        Dim convertString As Boolean = Date.TryParseExact(Date.FromOADate(CDbl(dataType)).ToString("d", System.Globalization.CultureInfo.CurrentUICulture), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
                                         If (convertString) Then
                                             dataType = convertedDate
                                         End If
                                     Else
                                         Dim convertedDate As Date
-                                        Dim convertString As Boolean = Date.TryParseExact(CStr(CDate(oPropClass.Value)), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
+                                        ' CDate reads the text with the current culture.
+                                        Dim convertString As Boolean = Date.TryParseExact(CDate(oPropClass.Value).ToString("d", System.Globalization.CultureInfo.CurrentUICulture), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
 
                                         If (convertString) Then
                                             dataType = convertedDate
                                         Else
-                                            ' A non-numeric value that parses as a date but does
-                                            ' not round-trip through "d" is stored as the current
-                                            ' time, not rejected.
+                                            ' A date that does not round-trip through "d" is
+                                            ' stored as the current time, not rejected.
                                             dataType = DateTime.Now()
                                         End If
                                     End If
@@ -948,22 +951,22 @@ Public Class Connector
 
                                 End If
 
-                                ' When no choice matches, dataType stays DBNull either way. An
-                                ' optional property is marked found, and a required one is not,
-                                ' but the flag is not read afterwards.
+                                ' When no choice matches, dataType stays DBNull and an optional
+                                ' property is left unset. A required one is rejected.
                                 If (bfound = False) Then
                                     If Not oProperty.GetState(idmPropDescState.idmPropRequired) Then
                                         dataType = DBNull.Value
                                         bfound = True
+                                    Else
+                                        Throw New BadValueException(String.Format(My.Resources.RES_ERR_DocPropDataTypeMismatch, oProperty.Name), oProperty.Name, String.Empty)
                                     End If
 
                                 End If
 
                         End Select
-                        ' DBNull.Value is not Nothing, so this test passes for every value,
-                        ' including DBNull. The property is therefore always written, and the loop
-                        ' stops at the first metadata entry whose name matches.
-                        If Not IsDBNull(dataType) OrElse Not dataType Is Nothing Then
+                        ' A value is written, and the loop stops at the first metadata entry whose
+                        ' name matches. DBNull leaves the property unset.
+                        If Not IsDBNull(dataType) AndAlso Not dataType Is Nothing Then
                             Dim prop As IDMObjects.Property = Me.GetProperty(oIDMDocument.Properties, oPropClass.Name)
                             prop.Value = dataType
                             Exit For

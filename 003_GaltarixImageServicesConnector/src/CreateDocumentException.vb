@@ -7,11 +7,11 @@ Imports Galtarix.ImageServices.ConnectorInterface
 
 ''' <summary>
 ''' Derives from ConnectorException directly, so ReleaseException and ConnectException handlers miss
-''' it; it is typed as IObjectStoreNotFoundException.
+''' it; it is typed as ICreateDocumentException.
 ''' </summary>
 Public Class CreateDocumentException
     Inherits ConnectorException
-    Implements IObjectStoreNotFoundException
+    Implements ICreateDocumentException
 #Region "Constructors"
     Public Sub New(ByVal message As String, ByVal offendingItemName As String, ByVal details As String)
         MyBase.New(message, offendingItemName, details)

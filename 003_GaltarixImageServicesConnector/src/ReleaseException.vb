@@ -11,7 +11,7 @@ Imports Galtarix.ImageServices.ConnectorInterface
 ''' </summary>
 Public Class ReleaseException
     Inherits ConnectorException
-    Implements IConnectException
+    Implements IReleaseException
 #Region "Constructors"
     Public Sub New(ByVal message As String, ByVal offendingItemName As String, ByVal details As String)
         MyBase.New(message, offendingItemName, details)

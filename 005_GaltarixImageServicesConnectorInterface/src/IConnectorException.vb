@@ -13,6 +13,7 @@ Public Interface IBadValueException : Inherits IConnectorException : End Interfa
 Public Interface IClassNotFoundException : Inherits IConnectorException : End Interface
 Public Interface IConnectException : Inherits IConnectorException : End Interface
 Public Interface IConversionException : Inherits IConnectorException : End Interface
+Public Interface ICreateDocumentException : Inherits IConnectorException : End Interface
 Public Interface IDocumentClassAccessDeniedException : Inherits IConnectorException : End Interface
 Public Interface IFolderAccessDeniedException : Inherits IConnectorException : End Interface
 Public Interface IFolderNotFoundException : Inherits IConnectorException : End Interface
@@ -26,5 +27,6 @@ Public Interface IObjectClassNotFoundException : Inherits IConnectorException : 
 Public Interface IObjectNotFoundException : Inherits IConnectorException : End Interface
 Public Interface IObjectStoreNotFoundException : Inherits IConnectorException : End Interface
 Public Interface IPropertyNotFoundException : Inherits IConnectorException : End Interface
+Public Interface IReleaseException : Inherits IConnectorException : End Interface
 Public Interface ITitleTooLongException : Inherits IConnectorException : End Interface
 Public Interface IUnmanageConnectedException : Inherits IConnectorException : End Interface

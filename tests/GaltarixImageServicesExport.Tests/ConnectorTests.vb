@@ -172,9 +172,24 @@ Public Class ConnectorTests
         Assert.Equal({strId}, Folders("ISLIB1").Single(Function(f) f.@name = "INVOICES").Elements("document").Select(Function(d) d.@id))
     End Sub
 
+    ''' <summary>A number is a day count (OLE Automation date); a time of day is dropped.</summary>
+    <Theory>
+    <InlineData("41365")>
+    <InlineData("2013-04-01 10:30:00")>
+    Public Sub ReleaseDocument_StoresTheDayOfANumericOrTimedDate(value As String)
+        Release(Invoice("InvoiceNo", "INV-42", "InvoiceDate", value), "Invoice")
+
+        Dim strDocument = Assert.Single(StoredDocuments("ISLIB1"))
+        Dim oDate = XElement.Load(Path.Combine(strDocument, "properties.xml")).Elements("property").Single(Function(p) p.@name = "InvoiceDate")
+        Assert.Equal("2013-04-01", oDate.@value)
+    End Sub
+
     <Fact>
     Public Sub ReleaseDocument_WithoutRequiredValue_ThrowsMissingRequiredPropertyException()
-        Assert.Throws(Of MissingRequiredPropertyException)(Sub() Release(Invoice("InvoiceNo", "", "Amount", "1"), "Invoice"))
+        Dim ex = Assert.Throws(Of MissingRequiredPropertyException)(Sub() Release(Invoice("InvoiceNo", "", "Amount", "1"), "Invoice"))
+        ' Callers tell a release error from a connection error by its interface.
+        Assert.IsAssignableFrom(Of IReleaseException)(ex)
+        Assert.False(TypeOf ex Is IConnectException)
         Assert.Empty(StoredDocuments("ISLIB1"))
     End Sub
 
