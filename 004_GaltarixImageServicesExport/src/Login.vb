@@ -159,7 +159,6 @@ Public Class Login
 
     Public Sub LoadLoginInformation()
         Dim customProps As CustomPropertiesAdapter
-        Dim strPassword As String
 
         If m_oSetupData Is Nothing Then
             customProps = m_oReleaseData.CustomProperties
@@ -173,7 +172,7 @@ Public Class Login
             m_strUsername = IIf(Not (m_oCrypto Is Nothing), _
                 m_oCrypto.Decrypt(m_oSetupData.UserName), m_oSetupData.UserName)
 
-            strPassword = IIf(Not (m_oCrypto Is Nothing), _
+            m_strPassword = IIf(Not (m_oCrypto Is Nothing), _
             m_oCrypto.Decrypt(m_oSetupData.Password), m_oSetupData.Password)
         End If
 

@@ -78,9 +78,9 @@ Public Class LoginForm
 
                     If bDomainResult = DialogResult.No Then
                         SetFocusToTextbox(txtUsername)
-                        ' Unlike the library prompt, declining here sets Cancel, which closes a
-                        ' modal dialog.
-                        Me.DialogResult = DialogResult.Cancel
+                        ' As with the library prompt, declining leaves the dialog open with focus
+                        ' on the user name.
+                        Me.DialogResult = DialogResult.None
                         Exit Sub
                     Else
                         m_oSetup.IsChangedUserNameOrUrl = True
@@ -117,11 +117,10 @@ Public Class LoginForm
     End Function
 
     Public Function DifferentDomain() As Boolean
-        If m_bNewReleaseScript OrElse m_oLogin.Domain Is Nothing Then
+        If m_bNewReleaseScript OrElse String.IsNullOrEmpty(m_oLogin.Domain) Then
             Return (False)
         End If
-        ' This is an exact, case-sensitive match. An empty saved library still differs from any
-        ' selected one.
+        ' This is an exact, case-sensitive match. With no saved library nothing differs.
         If Not (cboDomain.Text.Equals(m_oLogin.Domain)) Then
             Return (True)
         End If

@@ -20,6 +20,11 @@ Public Class Release
 	Private m_oConnector As ConnectorInterface.IConnector = Connector.Connector.GetInstance()
 	Private m_oReleaseData As TAPLib.IReleaseDataNet ' Used throughout this Class Module for Release Data from Galtarix Release
 	Private m_oLogin As Login
+	''' <summary>
+	''' The cached login, when it made the session because the stored login failed. The retries in
+	''' ReleaseDoc log in with it again.
+	''' </summary>
+	Private m_oCacheLogin As CacheLogin
 
 	''' <summary>
 	''' Set only after the class lookup succeeds. If the lookup throws, the next retry attempt looks
@@ -68,6 +73,7 @@ Public Class Release
 						' falls through to the login error below.
 						bIsConnected = RetryConnect(oCacheLogin.Username, oCacheLogin.Password, oCacheLogin.Domain)
 						If bIsConnected Then
+							m_oCacheLogin = oCacheLogin
 							Return True
 						End If
 					Catch ex As Exception
@@ -156,6 +162,7 @@ Public Class Release
 			Try
 				bIsConnected = RetryConnect(oCacheLogin.Username, oCacheLogin.Password, oCacheLogin.Domain)
 				If bIsConnected Then
+					m_oCacheLogin = oCacheLogin
 					Return True
 				End If
 			Catch ex As Exception
@@ -329,6 +336,8 @@ Public Class Release
 		' ******************************************************* 
 		backendDocument.Name = m_oDocClass.Name
 		Dim listProperties As List(Of IBackendPropertyClass) = backendDocument.MetaData
+		' Cleared first, so a retry of the same document does not add the values again.
+		listProperties.Clear()
 
 
 		For Each o As ReleaseLib.Value In m_oReleaseData.Values
@@ -440,10 +449,14 @@ Public Class Release
 						System.Threading.Thread.Sleep(200)
 						Connector.Connector.DisposeInstance(False)
 						m_oConnector = Connector.Connector.GetInstance()
-						' The result is ignored, so a failed login surfaces on the next attempt.
-						' An exception thrown here leaves the loop and goes straight to the outer
-						' handler.
-						RetryConnect(m_oLogin)
+						' The login that made the session logs in again. The result is ignored,
+						' so a failed login surfaces on the next attempt. An exception thrown
+						' here leaves the loop and goes straight to the outer handler.
+						If m_oCacheLogin Is Nothing Then
+							RetryConnect(m_oLogin)
+						Else
+							RetryConnect(m_oCacheLogin.Username, m_oCacheLogin.Password, m_oCacheLogin.Domain)
+						End If
 					End If
 				End Try
 			Next

@@ -218,8 +218,8 @@ Public Class Setup
                 m_oWaitForm.LoadSettings()
                 InitForm()
 
-                ' If saved data cannot be loaded, the setup dialog is never shown and the 0 set
-                ' after login is returned.
+                ' If saved data cannot be loaded, the setup dialog is never shown and -1 is
+                ' returned.
                 If (LoadSetupData() <> False) Then
 
                     m_oWaitForm.Hide()
@@ -238,13 +238,16 @@ Public Class Setup
                         ShowForm = 0
                     End If
 
+                Else
+                    ShowForm = (-1)
                 End If
             End Using
 
             m_oSetupForm = Nothing
 
-        Catch
-
+        Catch ex As Exception
+            Logger.Log(ex.Message, 0, True, Logger.TraceLevel.Error)
+            ShowForm = (-1)
         Finally
 
             m_oLoginForm = Nothing
@@ -255,6 +258,7 @@ Public Class Setup
 
             If Not m_oWaitForm Is Nothing Then
                 m_oWaitForm.Hide()
+                m_oWaitForm.Dispose()
                 m_oWaitForm = Nothing
             End If
 
@@ -320,7 +324,7 @@ Public Class Setup
     Private Function LoadSavedData() As Boolean
 
         ' Any exception from a single section fails the whole load, so the dialog is not shown
-        ' half-filled.
+        ' half-filled. The error is logged and shown.
         Try
             m_oStorageSetup.LoadData()
 
@@ -333,6 +337,7 @@ Public Class Setup
             Return True
 
         Catch ex As Exception
+            Logger.Log(ex.Message, 0, True, Logger.TraceLevel.Error)
             Return False
         End Try
 

@@ -21,12 +21,13 @@ Public Class WaitForm
 
     ''' <summary>
     ''' Repaints so the wait text shows while loading runs; if the repaint fails, the window hides
-    ''' and keeps the error's message and source.
+    ''' and keeps the error's number, message and source, which LoadSettings raises.
     ''' </summary>
     Private Sub WaitForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
             Refresh()
         Catch ex As Exception
+            m_lErrorVal = Err.Number
             m_strErrorDescription = ex.Message
             m_strErrorSource = ex.Source
             Hide()

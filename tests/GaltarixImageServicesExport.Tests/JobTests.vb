@@ -146,6 +146,8 @@ Public Class JobTests
                                     D.LogIn(f, "ISLIB2", "scan", "scan456", promptAtRelease:=True)
                                 End Sub).
             Answer(DialogResult.No).
+            Expect("LoginForm", Sub(f) D.LogIn(f, "ISLIB1", "clerk", "clerk789", promptAtRelease:=True)).
+            Answer(DialogResult.No).
             Expect("LoginForm", Sub(f) D.LogIn(f, "ISLIB1", "scan", "scan123", promptAtRelease:=True)).
             Expect("SetupForm", Sub(f)
                                     Assert.Equal("ISLIB1", D.Find(Of GroupBox)(f, "gbLibrary").Text)
@@ -159,7 +161,25 @@ Public Class JobTests
                                     D.Click(f, "btnCancel")
                                 End Sub)
         Assert.Equal(KfxReturnValue.KFX_REL_SUCCESS, oDialogs.Run(Function() SetupScript().RunUI()))
-        Assert.Equal({"You selected a different library. The current settings and links will be removed. Do you want to continue?"}, oDialogs.Messages)
+        Assert.Equal({"You selected a different library. The current settings and links will be removed. Do you want to continue?",
+                      "You are logging in as a different user. Do you want to continue?"}, oDialogs.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Setup_WithoutSetupDataOrWithASavedLinkThatCannotBeLoaded_ShowsTheErrorAndFails()
+        Dim oDialogs = New D().Answer(DialogResult.OK)
+        Assert.Equal(KfxReturnValue.KFX_REL_ERROR, oDialogs.Run(Function() New KfxReleaseSetupScript().RunUI()))
+        Assert.StartsWith("Null ReleaseSetupData in Setup.ShowForm", Assert.Single(oDialogs.Messages))
+
+        SaveSetup()
+        Dim oData As New ReleaseSetupData(m_strSetupFile)
+        oData.Links.Add("{@Status}", KfxLinkSourceType.KFX_REL_INDEXFIELD, "<FolderDestination />")
+        oData.Apply()
+        oDialogs = New D().
+            Expect("LoginForm", Sub(f) D.LogIn(f, "ISLIB1", "scan", "scan123")).
+            Answer(DialogResult.OK)
+        Assert.Equal(KfxReturnValue.KFX_REL_ERROR, oDialogs.Run(Function() SetupScript().RunUI()))
+        Assert.StartsWith("Invalid type", Assert.Single(oDialogs.Messages))
     End Sub
 
     <Fact>
@@ -219,6 +239,8 @@ Public Class JobTests
     <InlineData("AC_IMAGE_SINGLE_TIF_G4", "page1.tif,page2.tif", 1)>
     <InlineData("AC_IMAGE_TIF_G4", "page1.tif,page2.tif", 1)>
     <InlineData("TYPE_GALTARIX_PDF", "invoice.pdf,note.txt", 2)>
+    <InlineData("AC_IMAGE_SINGLE_TIF_G4", "note.txt", 1)>
+    <InlineData("TYPE_GALTARIX_PDF", "note.txt", 1)>
     Public Sub Release_StoresDocumentOfEachStructureWithConvertedValuesInItsFolder(imageType As String, files As String, documents As Integer)
         SaveSetup(imageType:=imageType)
 
