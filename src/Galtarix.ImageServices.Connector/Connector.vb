@@ -823,7 +823,7 @@ Public Class Connector
             For Each oProperty In oProperties
                 ' Properties that fail this state check are left unset, even when metadata carries
                 ' a value for them.
-                If oProperty.GetState(CType(11, idmPropDescState)) Then
+                If oProperty.GetState(idmPropDescState.idmPropCustom) Then
 
                     For Each oPropClass In oDocument.MetaData
                         If oPropClass.Name = oProperty.Name Then
@@ -1013,7 +1013,7 @@ Public Class Connector
                 ' The permission check sits inside the Try, so a denied library is retried like
                 ' any other failure. After five attempts it surfaces as ReleaseException, not
                 ' AccessDeniedException.
-                If (m_oGoLibrary.GetState(CType(5, idmLibraryState)) = False) Then
+                If (m_oGoLibrary.GetState(idmLibraryState.idmLibraryCanAddDocuments) = False) Then
                     Throw New AccessDeniedException(String.Format(My.Resources.RES_ERR_ReleaseInsufficientUserPerms, m_strUserName), String.Empty, String.Empty)
                 Else
                     oDocument.SaveNew(vFilePaths, idmSaveNewOptions.idmDocSaveNewKeep)
