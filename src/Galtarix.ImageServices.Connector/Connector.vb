@@ -384,10 +384,10 @@ Public Class Connector
             Try
                 If bFilterClassAllowsInstance Then
                     'ClassAllowsInstance should be used when getting values in importprofile window, supposed to return classes that was created in Quavoza.
-                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance), IDMObjects.ObjectSet)
+                    m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
                 Else
                     'Normally when user try to contribute file, no one class has been create in Quavoza before. It should be returned class which was just created in ImageServices. 
-                    m_oClasses = CType(m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll), IDMObjects.ObjectSet)
+                    m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
 
                 End If
             Catch ex As Exception
