@@ -351,15 +351,15 @@ Public Class Connector
     Private Function IDMWaitLogout(Optional ByVal strFilePath As String = "C:\IDMSyncWaitLogout.kec") As Boolean
         ' The loop polls every 100 ms until the file is gone or 2 * 60 * 1000 = 120000 ms have
         ' passed.
-        Dim igent As Boolean = True
+        Dim bWaiting As Boolean = True
         Dim itimeout As Integer = 2 * 60 * 1000
         Dim ispent As Integer = 0
-        While igent
+        While bWaiting
             If (System.IO.File.Exists(strFilePath)) Then
-                igent = True
+                bWaiting = True
                 System.Threading.Thread.Sleep(100)
             Else
-                igent = False
+                bWaiting = False
             End If
 
             ispent += 100
