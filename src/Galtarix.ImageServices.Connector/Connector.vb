@@ -764,7 +764,7 @@ Public Class Connector
 
 #Region " Create Document from BackendObject of Service "
     Private Sub AssignDocClassAndProperties(ByRef oIDMDocument As Document, oDocument As IBackendDocument, strDocClassValue As String)
-        Dim dataType As Object = DBNull.Value
+        Dim oValue As Object = DBNull.Value
         Dim letter As Short
 
         ' The document object is created before its class is checked. A class-not-found or
@@ -845,7 +845,7 @@ Public Class Connector
                             Continue For
                         End If
 
-                        dataType = DBNull.Value
+                        oValue = DBNull.Value
                         Select Case (oProperty.TypeID)
 
                             Case idmTypeID.idmTypeDate
@@ -854,13 +854,13 @@ Public Class Connector
                                     ' date): "41365" is 2013-04-01.
                                     If IsNumeric(oPropClass.Value) Then
                                         Dim convertedDate As Date
-                                        dataType = CDec(oPropClass.Value)
+                                        oValue = CDec(oPropClass.Value)
                                         ' The date is written with the short date pattern "d" of
                                         ' the current UI culture and parsed back with it, which
                                         ' keeps the day and drops a time of day.
-                                        Dim convertString As Boolean = Date.TryParseExact(Date.FromOADate(CDbl(dataType)).ToString("d", System.Globalization.CultureInfo.CurrentUICulture), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
+                                        Dim convertString As Boolean = Date.TryParseExact(Date.FromOADate(CDbl(oValue)).ToString("d", System.Globalization.CultureInfo.CurrentUICulture), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
                                         If (convertString) Then
-                                            dataType = convertedDate
+                                            oValue = convertedDate
                                         End If
                                     Else
                                         Dim convertedDate As Date
@@ -868,11 +868,11 @@ Public Class Connector
                                         Dim convertString As Boolean = Date.TryParseExact(CDate(oPropClass.Value).ToString("d", System.Globalization.CultureInfo.CurrentUICulture), "d", System.Globalization.CultureInfo.CurrentUICulture, System.Globalization.DateTimeStyles.None, convertedDate)
 
                                         If (convertString) Then
-                                            dataType = convertedDate
+                                            oValue = convertedDate
                                         Else
                                             ' A date that does not round-trip through "d" is
                                             ' stored as the current time, not rejected.
-                                            dataType = DateTime.Now()
+                                            oValue = DateTime.Now()
                                         End If
                                     End If
 
@@ -885,7 +885,7 @@ Public Class Connector
                                 Try
                                     ' CDbl parses with the current culture, and text it cannot
                                     ' parse becomes ConversionException.
-                                    dataType = CDbl(oPropClass.Value)
+                                    oValue = CDbl(oPropClass.Value)
 
                                 Catch ex As Exception
                                     Throw New ConversionException(String.Format(My.Resources.RES_ERR_DocPropDataTypeMismatch, oProperty.Name), oProperty.Name, String.Empty)
@@ -900,7 +900,7 @@ Public Class Connector
                                     Throw New IndexValueTooLongException(exMessage, oProperty.Name, String.Empty)
 
                                 End If
-                                dataType = oPropClass.Value
+                                oValue = oPropClass.Value
                             Case idmTypeID.idmTypeCharacter
                                 Dim bfound As Boolean = False
                                 'list 1
@@ -910,7 +910,7 @@ Public Class Connector
                                             ' For a one-character value that matches a choice ID,
                                             ' the stored value is its character code from Asc, not
                                             ' the choice ID.
-                                            dataType = Asc(oPropClass.Value)
+                                            oValue = Asc(oPropClass.Value)
                                             bfound = True
                                             Exit For
                                         End If
@@ -919,7 +919,7 @@ Public Class Connector
                                     If (bfound = False) Then
                                         For letter = 0 To oProperty.Choices.Count - 1
                                             If oProperty.Choices.Item(letter).Value = oPropClass.Value Then
-                                                dataType = oProperty.Choices.Item(letter).ID
+                                                oValue = oProperty.Choices.Item(letter).ID
                                                 bfound = True
                                                 Exit For
                                             End If
@@ -932,7 +932,7 @@ Public Class Connector
                                         If (oProperty.Choices.Item(letter).ID.ToString = oPropClass.Value) Then
                                             ' For a longer value that matches a choice ID, the
                                             ' numeric text is stored as a Short.
-                                            dataType = CShort(Val(oPropClass.Value))
+                                            oValue = CShort(Val(oPropClass.Value))
                                             bfound = True
                                             Exit For
                                         End If
@@ -941,7 +941,7 @@ Public Class Connector
                                     If (bfound = False) Then
                                         For letter = 0 To oProperty.Choices.Count - 1
                                             If oProperty.Choices.Item(letter).Value = oPropClass.Value Then
-                                                dataType = oProperty.Choices.Item(letter).ID
+                                                oValue = oProperty.Choices.Item(letter).ID
                                                 bfound = True
                                                 Exit For
                                             End If
@@ -951,11 +951,11 @@ Public Class Connector
 
                                 End If
 
-                                ' When no choice matches, dataType stays DBNull and an optional
+                                ' When no choice matches, oValue stays DBNull and an optional
                                 ' property is left unset. A required one is rejected.
                                 If (bfound = False) Then
                                     If Not oProperty.GetState(idmPropDescState.idmPropRequired) Then
-                                        dataType = DBNull.Value
+                                        oValue = DBNull.Value
                                         bfound = True
                                     Else
                                         Throw New BadValueException(String.Format(My.Resources.RES_ERR_DocPropDataTypeMismatch, oProperty.Name), oProperty.Name, String.Empty)
@@ -966,9 +966,9 @@ Public Class Connector
                         End Select
                         ' A value is written, and the loop stops at the first metadata entry whose
                         ' name matches. DBNull leaves the property unset.
-                        If Not IsDBNull(dataType) AndAlso Not dataType Is Nothing Then
+                        If Not IsDBNull(oValue) AndAlso Not oValue Is Nothing Then
                             Dim prop As IDMObjects.Property = Me.GetProperty(oIDMDocument.Properties, oPropClass.Name)
-                            prop.Value = dataType
+                            prop.Value = oValue
                             Exit For
                         End If
 
