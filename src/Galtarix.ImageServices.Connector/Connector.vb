@@ -765,7 +765,7 @@ Public Class Connector
 #Region " Create Document from BackendObject of Service "
     Private Sub AssignDocClassAndProperties(ByRef oIDMDocument As Document, oDocument As IBackendDocument, strDocClassValue As String)
         Dim oValue As Object = DBNull.Value
-        Dim letter As Short
+        Dim iChoice As Short
 
         ' The document object is created before its class is checked. A class-not-found or
         ' access-denied exception below leaves this object assigned to the ByRef argument.
@@ -905,8 +905,8 @@ Public Class Connector
                                 Dim bfound As Boolean = False
                                 'list 1
                                 If oPropClass.Value.Length = 1 Then
-                                    For letter = 0 To oProperty.Choices.Count - 1
-                                        If (oProperty.Choices.Item(letter).ID.ToString = oPropClass.Value) Then
+                                    For iChoice = 0 To oProperty.Choices.Count - 1
+                                        If (oProperty.Choices.Item(iChoice).ID.ToString = oPropClass.Value) Then
                                             ' For a one-character value that matches a choice ID,
                                             ' the stored value is its character code from Asc, not
                                             ' the choice ID.
@@ -917,9 +917,9 @@ Public Class Connector
                                     Next
 
                                     If (bfound = False) Then
-                                        For letter = 0 To oProperty.Choices.Count - 1
-                                            If oProperty.Choices.Item(letter).Value = oPropClass.Value Then
-                                                oValue = oProperty.Choices.Item(letter).ID
+                                        For iChoice = 0 To oProperty.Choices.Count - 1
+                                            If oProperty.Choices.Item(iChoice).Value = oPropClass.Value Then
+                                                oValue = oProperty.Choices.Item(iChoice).ID
                                                 bfound = True
                                                 Exit For
                                             End If
@@ -928,8 +928,8 @@ Public Class Connector
                                     End If
                                 Else
                                     'list2
-                                    For letter = 0 To oProperty.Choices.Count - 1
-                                        If (oProperty.Choices.Item(letter).ID.ToString = oPropClass.Value) Then
+                                    For iChoice = 0 To oProperty.Choices.Count - 1
+                                        If (oProperty.Choices.Item(iChoice).ID.ToString = oPropClass.Value) Then
                                             ' For a longer value that matches a choice ID, the
                                             ' numeric text is stored as a Short.
                                             oValue = CShort(Val(oPropClass.Value))
@@ -939,9 +939,9 @@ Public Class Connector
                                     Next
 
                                     If (bfound = False) Then
-                                        For letter = 0 To oProperty.Choices.Count - 1
-                                            If oProperty.Choices.Item(letter).Value = oPropClass.Value Then
-                                                oValue = oProperty.Choices.Item(letter).ID
+                                        For iChoice = 0 To oProperty.Choices.Count - 1
+                                            If oProperty.Choices.Item(iChoice).Value = oPropClass.Value Then
+                                                oValue = oProperty.Choices.Item(iChoice).ID
                                                 bfound = True
                                                 Exit For
                                             End If
