@@ -407,8 +407,7 @@ Public Class Connector
             ' A listing that failed leaves m_oClasses Nothing, and the list stays empty.
             If m_oClasses Is Nothing Then Return aClassList
             For Each oClassDescription As IDMObjects.ClassDescription In m_oClasses
-                Dim oBackendClass As IBackendObjectClass = New BackendObjectClass(oClassDescription.Name)
-                aClassList.Add(oBackendClass)
+                aClassList.Add(New BackendObjectClass(oClassDescription.Name))
             Next
         End If
 
@@ -666,7 +665,6 @@ Public Class Connector
     ''' </summary>
     Private Function FindFolder(folderpath As String, Optional bWithCache As Boolean = True) As IBackendFolder
         ' Search for the folder with path "/folderpath", under the root folder.
-        Dim oIBFolder As IBackendFolder = Nothing
         Dim oIDMFolder As IDMObjects.Folder = Nothing
 
         If bWithCache Then oIDMFolder = Me.GetCacheFolder(folderpath)
@@ -691,8 +689,7 @@ Public Class Connector
             Next
         End If
 
-        oIBFolder = Me.RetriveToBackendFolder(m_oCacheFolder)
-        FindFolder = oIBFolder
+        FindFolder = Me.RetriveToBackendFolder(m_oCacheFolder)
     End Function
 
     ''' <summary>
@@ -725,7 +722,6 @@ Public Class Connector
     End Function
 
     Private Function CreateFolder(folderpath As String) As Galtarix.ImageServices.ConnectorInterface.IBackendFolder
-        Dim oFolder As IBackendFolder = Nothing
         Dim oIDMFolder As IDMObjects.Folder
         oIDMFolder = CType(m_oGoLibrary.CreateObject(idmObjectType.idmObjTypeFolder, String.Empty), IDMObjects.Folder)
         ' The name is stored upper-case so the upper-cased lookup in FindFolder and GetIDMFolder
@@ -735,8 +731,7 @@ Public Class Connector
 
         m_oCacheFolder = oIDMFolder
 
-        oFolder = RetriveToBackendFolder(m_oCacheFolder)
-        CreateFolder = oFolder
+        CreateFolder = RetriveToBackendFolder(m_oCacheFolder)
 
     End Function
 
