@@ -3,25 +3,6 @@ namespace IDMObjects
     using System.Runtime.InteropServices;
     
     /// <summary>
-    /// Handlers of this delegate must assign bUpdate before returning, because it is an out
-    /// parameter. Both objects reach the handler as IDispatch references, not as typed interfaces.
-    /// </summary>
-    [ComVisibleAttribute(false)]
-    public delegate void IFnDocumentWizardEvents_BeforeSecurityChangeEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pToObject, [InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pFromObject, out bool bUpdate);
-    
-    [ComVisibleAttribute(false)]
-    public delegate void IFnDocumentWizardEvents_DocClassChangeEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pObject);
-    
-    [ComVisibleAttribute(false)]
-    public delegate void IFnDocumentWizardEvents_RootActionAvailableEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pRootAction);
-    
-    [ComVisibleAttribute(false)]
-    public delegate void IFnDocumentWizardEvents_WizardCancelEventHandler();
-    
-    [ComVisibleAttribute(false)]
-    public delegate void IFnDocumentWizardEvents_WizardFinishEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pObject);
-    
-    /// <summary>
     /// TypeLibType 4176 marks the interface as dual, dispatchable and nonextensible. Calls may go
     /// through the vtable or through IDispatch using the DispIds.
     /// </summary>

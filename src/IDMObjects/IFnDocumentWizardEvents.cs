@@ -45,8 +45,7 @@ namespace IDMObjects {
     }
     
     /// <summary>
-    /// Delegates are declared for only five of the ten events. ComVisible(false) keeps these
-    /// delegates out of COM exports.
+    /// One delegate per event. ComVisible(false) keeps these delegates out of COM exports.
     /// </summary>
     [ComVisible(false)]
     public delegate void IFnDocumentWizardEvents_BeforePropertiesChangeEventHandler([In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object pToObject, [In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object pFromObject, out bool bUpdate);
@@ -62,4 +61,23 @@ namespace IDMObjects {
     
     [ComVisible(false)]
     public delegate void IFnDocumentWizardEvents_AfterPublishSaveEventHandler([In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object pObject);
+    
+    /// <summary>
+    /// Handlers of this delegate must assign bUpdate before returning, because it is an out
+    /// parameter. Both objects reach the handler as IDispatch references, not as typed interfaces.
+    /// </summary>
+    [ComVisibleAttribute(false)]
+    public delegate void IFnDocumentWizardEvents_BeforeSecurityChangeEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pToObject, [InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pFromObject, out bool bUpdate);
+    
+    [ComVisibleAttribute(false)]
+    public delegate void IFnDocumentWizardEvents_DocClassChangeEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pObject);
+    
+    [ComVisibleAttribute(false)]
+    public delegate void IFnDocumentWizardEvents_RootActionAvailableEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pRootAction);
+    
+    [ComVisibleAttribute(false)]
+    public delegate void IFnDocumentWizardEvents_WizardCancelEventHandler();
+    
+    [ComVisibleAttribute(false)]
+    public delegate void IFnDocumentWizardEvents_WizardFinishEventHandler([InAttribute()] [MarshalAsAttribute(UnmanagedType.IDispatch)] object pObject);
 }
