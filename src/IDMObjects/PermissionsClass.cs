@@ -8,7 +8,7 @@ namespace IDMObjects {
 	/// Represents a group of Permission objects.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("986DFC85-44B1-11D1-B5F5-00805FCBF45B")]
 	[ComImport()]
 	public class PermissionsClass : IFnPermissionsList, Permissions, IEnumerable {

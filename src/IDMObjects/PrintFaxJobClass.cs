@@ -7,7 +7,7 @@ namespace IDMObjects {
 	/// Represents a fax printer job.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("82D942A1-050C-11D4-9264-00105A29E810")]
 	[ComImport()]
 	public class PrintFaxJobClass : IFnPrintFaxJobDual, PrintFaxJob {

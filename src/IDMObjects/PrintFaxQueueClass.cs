@@ -7,7 +7,7 @@ namespace IDMObjects {
 	/// Represents a queue of print or fax jobs for a single printer.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("D0842532-010E-11D4-9264-00105A29E810")]
 	[ComImport()]
 	public class PrintFaxQueueClass : IFnPrintFaxQueueDual, PrintFaxQueue {

@@ -7,7 +7,7 @@ namespace IDMObjects {
 	/// Represents a print or fax service for a printing device.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("90FDEC8E-F616-11D3-9261-00105A29E810")]
 	[ComImport()]
 	public class PrintFaxServiceClass : IFnPrintFaxServiceDual, PrintFaxService {

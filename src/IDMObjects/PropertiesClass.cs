@@ -8,7 +8,7 @@ namespace IDMObjects {
 	/// Represents a group of Property objects.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("64271EA1-479C-11D0-B200-0020AF398F15")]
 	[ComImport()]
 	public class PropertiesClass : IFnPropertiesDual, Properties, IEnumerable {

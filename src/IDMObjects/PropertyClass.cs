@@ -10,7 +10,7 @@ namespace IDMObjects {
 	/// </summary>
 	[DefaultMemberAttribute("Value")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("996C94A1-47BF-11D0-B200-0020AF398F15")]
 	[ComImport()]
 	public class PropertyClass : IFnPropertyDual, Property {

@@ -11,7 +11,7 @@ namespace IDMObjects {
 	/// <remarks>This type is CoClass for the PropertyDescription type.</remarks>
 	[DefaultMember("Name")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("9FE16DC9-E945-11CF-B1FF-0020AF398F15")]
 	[ComImport()]
 	public class PropertyDescriptionClass : IFnPropertyDescriptionDual, PropertyDescription {

@@ -7,7 +7,7 @@ namespace IDMObjects
 	/// <summary>
 	/// Defines the operations that are performed on a document to obtain properties.
 	/// </summary>
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable))), Guid("6F78C9C6-0509-11D4-B5FA-0060081EC764")]
+	[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("6F78C9C6-0509-11D4-B5FA-0060081EC764")]
 	[ComImport()]
 	public interface PropertyDescriptionPlugIn
 	{

@@ -8,7 +8,7 @@ namespace IDMObjects {
 	/// Represents the list of properties associated with a PropertyDescription object.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("BFD54EE1-5285-11D0-B200-0020AF398F15")]
 	[ComImport()]
 	public class PropertyDescriptionsClass : IFnPropertyDescriptionsDual, PropertyDescriptions, IEnumerable {

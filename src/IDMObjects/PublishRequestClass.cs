@@ -7,7 +7,7 @@ namespace IDMObjects {
 	/// Represents a Publish Request object.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("C02D4A12-727D-11D2-9947-00805FCB0CE6")]
 	[ComImport()]
 	public class PublishRequestClass : IFnPubReqDual, PublishRequest, IFnPubReq {

@@ -7,7 +7,7 @@ namespace IDMObjects {
 	/// Represents a published element.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("1EA627E0-7D86-11D2-9950-00805FCB0CE6")]
 	[ComImport()]
 	public class PublishedElementClass : IFnPubElemDual, PublishedElement {

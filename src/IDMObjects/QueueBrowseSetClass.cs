@@ -9,7 +9,7 @@ namespace IDMObjects {
 	/// </summary>
 	[DefaultMemberAttribute("Entry")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("EF1B1D12-50CB-11D1-9774-00A0244D4F86")]
 	[ComImport()]
 	public class QueueBrowseSetClass : IFnQueueBrowseSetDual, QueueBrowseSet {

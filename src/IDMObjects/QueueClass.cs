@@ -9,7 +9,7 @@ namespace IDMObjects {
 	/// </summary>
 	[DefaultMemberAttribute("PathName")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("CBE87601-40FD-11D1-975E-00A0244D4F86")]
 	[ComImport()]
 	public class QueueClass : IFnQueueDual, Queue {

@@ -11,7 +11,7 @@ namespace IDMObjects
 	/// <remarks>This type is CoClass for the QueueEntries type.</remarks>
 	[DefaultMember("Item")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("C39101A2-4FEE-11D1-9773-00A0244D4F86")]
 	[ComImport()]
 	public class QueueEntriesClass : IFnQueueEntriesDual, QueueEntries, IEnumerable

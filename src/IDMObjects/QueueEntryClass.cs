@@ -10,7 +10,7 @@ namespace IDMObjects
 	/// <remarks>This type is CoClass for the QueueEntry type.</remarks>
 	[DefaultMember("Properties")]
 	[ClassInterface(ClassInterfaceType.None)]
-	[TypeLibType(((System.Int16)(TypeLibTypeFlags.FCanCreate)))]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[Guid("B82DC2C5-50A8-11D1-9774-00A0244D4F86")]
 	[ComImport()]
 	public class QueueEntryClass : IFnQueueEntryDual, QueueEntry
