@@ -3,7 +3,7 @@ namespace IDMObjects
     using System.Runtime.InteropServices;
     
     /// <summary>
-    /// TypeLibType 4176 marks the interface as dual, dispatchable and nonextensible. Calls may go
+    /// TypeLibType 4176 marks the interface as dual, dispatchable and hidden. Calls may go
     /// through the vtable or through IDispatch using the DispIds.
     /// </summary>
     [ComImport()]
@@ -220,7 +220,7 @@ namespace IDMObjects
     }
     
     /// <summary>
-    /// TypeLibType 4160 marks this interface as dual and dispatchable, without the nonextensible
+    /// TypeLibType 4160 marks this interface as dual and dispatchable, without the hidden
     /// flag used on the object interfaces above.
     /// </summary>
     [ComImport()]
