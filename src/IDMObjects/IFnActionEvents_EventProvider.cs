@@ -37,7 +37,7 @@ namespace IDMObjects
             // the COM object raises, or FindConnectionPoint fails.
             Guid g = new Guid(new byte[] {229, 152, 128, 188, 122, 45, 210, 17, 187, 54, 0, 96, 8, 22, 29, 187});
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = (IConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -51,7 +51,7 @@ namespace IDMObjects {
             // A failing lookup throws; m_ConnectionPoint then stays null and the list is not
             // created, so a later add tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref IID_IFnDocumentWizardEvents, out oCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(oCP));
+            m_ConnectionPoint = oCP;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
