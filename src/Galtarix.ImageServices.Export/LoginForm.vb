@@ -100,7 +100,7 @@ Public Class LoginForm
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             ' DialogResult is left unset on failure, so the dialog stays open for another try.
-            Galtarix.TAPCommon.TAPLib.Logger.Log(ex.Message, 0, True, Galtarix.TAPCommon.TAPLib.Logger.TraceLevel.Error)
+            Galtarix.TAPCommon.TAPLib.Logger.Log(ex.Message, Galtarix.TAPCommon.TAPLib.Logger.Severity.Error, True, Galtarix.TAPCommon.TAPLib.Logger.TraceLevel.Error)
         End Try
     End Sub
 

@@ -227,7 +227,7 @@ Public Class Release
 		strErrMsg = ex.Message
 
 		' The message is trimmed for the log but sent to the batch as it is.
-		Logger.Log(strErrMsg.Trim(), 0, False, Logger.TraceLevel.ERR)
+		Logger.Log(strErrMsg.Trim(), Logger.Severity.Error, False, Logger.TraceLevel.ERR)
 
 		m_oReleaseData.SendMessage(strErrMsg) ' Logs and displays error messages above in batch
 	End Sub
@@ -391,7 +391,7 @@ Public Class Release
 		End If
 
 		' Always returns 0; storage failures reach the caller as exceptions.
-		Return 0
+		Return ReleaseLib.KfxReturnValue.KFX_REL_SUCCESS
 	End Function
 
 	''' <summary>
@@ -414,7 +414,7 @@ Public Class Release
 			m_oReleaseData = releaseDataNet
 
 			' Give the return value an initial error value in case the release fails:
-			nReturnVal = (-1)
+			nReturnVal = ReleaseLib.KfxReturnValue.KFX_REL_ERROR
 
 			' Create the document:
 			Dim backendDoc As IBackendDocument = New BackendDocument()
@@ -479,7 +479,7 @@ Public Class Release
 			' message.
 			Logger.Log(sLastError, False, Logger.TraceLevel.ERR)
 			m_oReleaseData.SendMessage(strUserMessage)  ' Display error message in batch
-			nReturnVal = (-1) ' Has meaning of "Reject Document" for this error BUT "REJECT DOCUMENT" MESSAGE IS NOT INCLUDED IN ERROR MESSAGE SENT TO RELEASE
+			nReturnVal = ReleaseLib.KfxReturnValue.KFX_REL_ERROR ' Has meaning of "Reject Document" for this error BUT "REJECT DOCUMENT" MESSAGE IS NOT INCLUDED IN ERROR MESSAGE SENT TO RELEASE
 
 		Finally
 

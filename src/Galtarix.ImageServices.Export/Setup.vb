@@ -163,9 +163,9 @@ Public Class Setup
             Using (m_oLoginForm)
                 Dim dlgResult As DialogResult = m_oLoginForm.ShowDialog()
                 If dlgResult = System.Windows.Forms.DialogResult.Cancel Then
-                    ShowForm = 0
+                    ShowForm = KfxReturnValue.KFX_REL_SUCCESS
                 ElseIf dlgResult = System.Windows.Forms.DialogResult.Abort Then
-                    ShowForm = (-1)
+                    ShowForm = KfxReturnValue.KFX_REL_ERROR
                 End If
                 ' A cancelled or aborted login ends setup here. The pending flag is written and
                 ' applied first so it is not lost. The Finally block still runs after Exit
@@ -180,7 +180,7 @@ Public Class Setup
 
                 If dlgResult = DialogResult.OK Then
                     m_oConnector = m_oLogin.Connector
-                    ShowForm = 0
+                    ShowForm = KfxReturnValue.KFX_REL_SUCCESS
                 End If
 
                 ' BreakLinks is read only after the login dialog closes. Removing the custom
@@ -227,27 +227,27 @@ Public Class Setup
                     Dim dlgResult As DialogResult = m_oSetupForm.ShowDialog()
 
                     If (dlgResult = DialogResult.Abort) Then
-                        ShowForm = (-1)
+                        ShowForm = KfxReturnValue.KFX_REL_ERROR
                     ElseIf (dlgResult = DialogResult.Cancel) Then
                         If (m_bIndexDeleteDirty = True) Then
                             CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "ActionEvent_Dirty", "True")
                             m_oSetupData.Apply()
                         End If
-                        ShowForm = 0
+                        ShowForm = KfxReturnValue.KFX_REL_SUCCESS
                     Else
-                        ShowForm = 0
+                        ShowForm = KfxReturnValue.KFX_REL_SUCCESS
                     End If
 
                 Else
-                    ShowForm = (-1)
+                    ShowForm = KfxReturnValue.KFX_REL_ERROR
                 End If
             End Using
 
             m_oSetupForm = Nothing
 
         Catch ex As Exception
-            Logger.Log(ex.Message, 0, True, Logger.TraceLevel.Error)
-            ShowForm = (-1)
+            Logger.Log(ex.Message, Logger.Severity.Error, True, Logger.TraceLevel.Error)
+            ShowForm = KfxReturnValue.KFX_REL_ERROR
         Finally
 
             m_oLoginForm = Nothing
@@ -337,7 +337,7 @@ Public Class Setup
             Return True
 
         Catch ex As Exception
-            Logger.Log(ex.Message, 0, True, Logger.TraceLevel.Error)
+            Logger.Log(ex.Message, Logger.Severity.Error, True, Logger.TraceLevel.Error)
             Return False
         End Try
 

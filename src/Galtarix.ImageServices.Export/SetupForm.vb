@@ -56,7 +56,7 @@ Public Class SetupForm
         '
         ' Log dialog proc exception stack trace
         '
-        Logger.Log(ex.ToString(), 0, False, Logger.TraceLevel.Error)
+        Logger.Log(ex.ToString(), Logger.Severity.Error, False, Logger.TraceLevel.Error)
         ' After an unexpected error the OK flag is cleared, so the next close asks about unsaved
         ' edits rather than saving on its own.
         m_bIsOKbuttonClicked = False
