@@ -42,7 +42,7 @@ Public Class DocumentSetup
             Return
         End If
 
-        Dim strDocumentClass As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, constants.CP_DOC_OBJ_CLASS)
+        Dim strDocumentClass As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_DOC_OBJ_CLASS)
         Dim bDocumentClassIsValid As Boolean
 
         ' A stored class that is no longer in the visible list is ignored, so the rows built by
@@ -163,7 +163,7 @@ Public Class DocumentSetup
 
         Dim documentClass As BackendObjectClass = m_oBackend.DocumentClass
 
-        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, constants.CP_DOC_OBJ_CLASS, documentClass.Name)
+        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_DOC_OBJ_CLASS, documentClass.Name)
 
         Dim serialized As String
         Dim quavoZaDest As QuavoZaDestination

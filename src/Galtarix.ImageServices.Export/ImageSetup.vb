@@ -17,7 +17,7 @@ Public Class ImageSetup
     Public Overrides Sub LoadData()
         Init()
         ' An unknown or missing type selects the first entry.
-        m_oBackend.SetImageType(CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, constants.CP_IMAGE_TYPE))
+        m_oBackend.SetImageType(CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_IMAGE_TYPE))
     End Sub
 
     Public Overrides Sub VerifyData()
@@ -28,7 +28,7 @@ Public Class ImageSetup
 
     Public Overrides Sub Save()
         ' Stored as the member name, which Release.CopyDocument parses back with Enum.Parse.
-        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, constants.CP_IMAGE_TYPE, m_oBackend.ImageType.ACValue.ToString())
+        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_IMAGE_TYPE, m_oBackend.ImageType.ACValue.ToString())
     End Sub
 
 End Class

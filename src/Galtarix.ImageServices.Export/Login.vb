@@ -176,10 +176,10 @@ Public Class Login
             m_oCrypto.Decrypt(m_oSetupData.Password), m_oSetupData.Password)
         End If
 
-        m_strDomain = CustomPropsUtil.ReadCustomProperty(customProps, "Domain")
+        m_strDomain = CustomPropsUtil.ReadCustomProperty(customProps, Constants.CP_DOMAIN)
         ' Only the exact string "True" enables the prompt. A missing or other value reads as
         ' False.
-        m_bLoginPromptAtRelease = (CustomPropsUtil.ReadCustomProperty(customProps, "Allow_Login") = "True")
+        m_bLoginPromptAtRelease = (CustomPropsUtil.ReadCustomProperty(customProps, Constants.CP_ALLOW_LOGIN) = Constants.TAP_TRUE)
     End Sub
 
 
@@ -190,11 +190,11 @@ Public Class Login
 
             m_oSetupData.Password = IIf(Not (m_oCrypto Is Nothing), _
                 m_oCrypto.Encrypt(Password), Password)
-            CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "Domain", Domain)
+            CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_DOMAIN, Domain)
             If (LoginPromptAtRelease) Then
-                CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "Allow_Login", "True")
+                CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ALLOW_LOGIN, Constants.TAP_TRUE)
             Else
-                CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "Allow_Login", "False")
+                CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ALLOW_LOGIN, Constants.TAP_FALSE)
             End If
             m_oCrypto.SaveObjectID()
 

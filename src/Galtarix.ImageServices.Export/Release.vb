@@ -94,7 +94,7 @@ Public Class Release
 
 		Catch exc As Exception
 			' If this is a batch login, try to prompt for login again (if enabled in settings)
-			If CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, "Allow_Login") = "True" Then
+			If CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, Constants.CP_ALLOW_LOGIN) = Constants.TAP_TRUE Then
 				' Only this path can show a login dialog, and only when Connect threw rather than
 				' returned False.
 				Return TryToLoginAgain(oCacheLogin, exc)
@@ -247,7 +247,7 @@ Public Class Release
 
 		If m_bIsLoaded = False Then ' Determine if document object has already been initialized
 
-			strDocClassName = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, "DOC_DOC_CLASS")
+			strDocClassName = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, Constants.CP_DOC_OBJ_CLASS)
 			m_oDocClass = GetDocumentClassAndProperty(strDocClassName)
 		End If
 		m_bIsLoaded = True ' ...flag so that initialization will only occurs once per batch
@@ -302,10 +302,10 @@ Public Class Release
 
 		' Check the configuration option to release to folder. If the option is set, 
 		' get the folder or create it if it does not exist.
-		Dim strReleaseToFolder As String = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, "Release_To_Folder")
-		If strReleaseToFolder = "True" Then
+		Dim strReleaseToFolder As String = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, Constants.CP_RELEASE_TO_FOLDER)
+		If strReleaseToFolder = Constants.TAP_TRUE Then
 			For Each o As ReleaseLib.Value In m_oReleaseData.Values
-				If o.Destination = "1" Then
+				If o.Destination = Constants.CP_FOLDER Then
 					strFolderName = o.Value
 					m_oBackendFolderToRelease = m_oConnector.GetOrCreateFolder(o.Value)
 
@@ -381,10 +381,10 @@ Public Class Release
 		Dim strDirectoryPath As String = String.Empty
 
 		' The setting is read again here, so a folder is passed only when the option is "True".
-		Dim strReleaseToFolder As String = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, "Release_To_Folder")
+		Dim strReleaseToFolder As String = CustomPropsUtil.ReadCustomProperty(m_oReleaseData.CustomProperties, Constants.CP_RELEASE_TO_FOLDER)
 		' Check the configuration option to release to folder. If the option is set, 
 		' release the document into the folder, otherwise release it without a folder. 
-		If strReleaseToFolder = "True" Then
+		If strReleaseToFolder = Constants.TAP_TRUE Then
 			m_oConnector.ReleaseDocument(backendDocument, backendFolder, strDocClassName, bIsMultiDoc)
 		Else
 			m_oConnector.ReleaseDocument(backendDocument, Nothing, strDocClassName, bIsMultiDoc)
@@ -547,7 +547,7 @@ Public Class Release
         Dim strFileNameImage As String = String.Empty
         Dim strFileNameEDocument As String = String.Empty
 
-        Dim strImageType As String = CustomPropsUtil.ReadCustomProperty(releaseDataNet.CustomProperties, "Image_Type")
+        Dim strImageType As String = CustomPropsUtil.ReadCustomProperty(releaseDataNet.CustomProperties, Constants.CP_IMAGE_TYPE)
         ' Enum.Parse throws when Image_Type is missing or names no member. That error is reported
         ' through ReleaseDoc's handler.
         eImageType = System.Enum.Parse(GetType(TAPLib.AC_IMAGE_TYPE), strImageType)

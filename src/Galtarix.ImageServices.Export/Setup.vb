@@ -172,7 +172,7 @@ Public Class Setup
                 ' Function.
                 If (dlgResult = System.Windows.Forms.DialogResult.Cancel Or dlgResult = System.Windows.Forms.DialogResult.Abort) Then
                     If (m_bIndexDeleteDirty = True) Then
-                        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "ActionEvent_Dirty", "True")
+                        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY, Constants.TAP_TRUE)
                         m_oSetupData.Apply()
                     End If
                     Exit Function
@@ -202,8 +202,8 @@ Public Class Setup
 
             ' Restores the pending flag from a cancelled earlier session, so SaveSetupData still
             ' runs the unused field checks.
-            Dim check_dirty As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, "ActionEvent_Dirty")
-            If ((m_bIndexDeleteDirty = False) AndAlso (check_dirty = "True")) Then
+            Dim check_dirty As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY)
+            If ((m_bIndexDeleteDirty = False) AndAlso (check_dirty = Constants.TAP_TRUE)) Then
                 m_bIndexDeleteDirty = True
             End If
 
@@ -230,7 +230,7 @@ Public Class Setup
                         ShowForm = KfxReturnValue.KFX_REL_ERROR
                     ElseIf (dlgResult = DialogResult.Cancel) Then
                         If (m_bIndexDeleteDirty = True) Then
-                            CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "ActionEvent_Dirty", "True")
+                            CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY, Constants.TAP_TRUE)
                             m_oSetupData.Apply()
                         End If
                         ShowForm = KfxReturnValue.KFX_REL_SUCCESS
@@ -378,12 +378,12 @@ Public Class Setup
         m_oGeneralSetup.Save()
 
         ' These markers are written after the sections so the wipe above cannot remove them.
-        m_oSetupData.CustomProperties.Add("CURRENT_SCRIPT__VERSION", "8.0")
+        m_oSetupData.CustomProperties.Add(Constants.CP_CURRENT_VERSION, Constants.CURRENT_VERSION)
 
-        m_oSetupData.CustomProperties.Add("USER_UPGRADED", "False")
+        m_oSetupData.CustomProperties.Add(Constants.CP_USER_UPGRADED, Constants.TAP_FALSE)
 
         ' Clearing the pending flag here means the next open is no longer forced dirty.
-        CustomPropsUtil.DeleteCustomProperty(m_oSetupData.CustomProperties, "ActionEvent_Dirty")
+        CustomPropsUtil.DeleteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY)
         m_bIndexDeleteDirty = False
 
         ' Nothing is persisted until Apply, so a failed check above leaves the stored setup

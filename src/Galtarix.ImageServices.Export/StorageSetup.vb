@@ -20,14 +20,14 @@ Public Class StorageSetup
 
     Public Overloads Overrides Sub LoadData()
 
-        m_oBackend.Domain = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, "Domain")
+        m_oBackend.Domain = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_DOMAIN)
         ' Only the exact text "True" turns folder export on; any other value, such as "true",
         ' reads as False. Save writes "True" or "False".
-        m_oBackend.IsReleaseToFolder = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, "Release_To_Folder") = "True"
+        m_oBackend.IsReleaseToFolder = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_RELEASE_TO_FOLDER) = Constants.TAP_TRUE
 
         ' The folder name is read from the first link with destination "1", which is the
         ' destination Save writes.
-        Dim link As ILink = CType(m_oSetupData.Links, IEnumerable(Of ILink)).Where(Function(l) l.Destination = "1").Select(Function(l) l).FirstOrDefault()
+        Dim link As ILink = CType(m_oSetupData.Links, IEnumerable(Of ILink)).Where(Function(l) l.Destination = Constants.CP_FOLDER).Select(Function(l) l).FirstOrDefault()
 
         ' An absent link or empty source leaves the backend's current folder name unchanged.
         If link IsNot Nothing AndAlso Not String.IsNullOrEmpty(link.Source) Then
@@ -45,9 +45,9 @@ Public Class StorageSetup
 
     Public Overloads Overrides Sub Save()
         m_oBackend.FolderName = m_oBackend.FolderName.Trim
-        Dim releaseToFolder As String = CStr(IIf(m_oBackend.IsReleaseToFolder, "True", "False"))
-        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, "Release_To_Folder", releaseToFolder)
-        m_oSetupData.Links.Add(m_oBackend.FolderName, KfxLinkSourceType.KFX_REL_INDEXFIELD, "1")
+        Dim releaseToFolder As String = CStr(IIf(m_oBackend.IsReleaseToFolder, Constants.TAP_TRUE, Constants.TAP_FALSE))
+        CustomPropsUtil.WriteCustomProperty(m_oSetupData.CustomProperties, Constants.CP_RELEASE_TO_FOLDER, releaseToFolder)
+        m_oSetupData.Links.Add(m_oBackend.FolderName, KfxLinkSourceType.KFX_REL_INDEXFIELD, Constants.CP_FOLDER)
 
     End Sub
 
