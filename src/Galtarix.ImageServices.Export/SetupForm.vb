@@ -178,13 +178,13 @@ Public Class SetupForm
     Protected Friend Overrides Function GetHelpId() As String
         ' Indexes follow the order the tabs are added to SetupTabControl: storage, document,
         ' image, general. Reordering the tabs needs this mapping changed too.
-        If SetupTabControl.SelectedIndex = 0 Then
+        If SetupTabControl.SelectedIndex = Constants.TabPageIndex.StorageTab Then
             Return "c_storagesettingstab.html"
-        ElseIf SetupTabControl.SelectedIndex = 1 Then
+        ElseIf SetupTabControl.SelectedIndex = Constants.TabPageIndex.DocumentTab Then
             Return "c_documentsettingstab.html"
-        ElseIf SetupTabControl.SelectedIndex = 2 Then
+        ElseIf SetupTabControl.SelectedIndex = Constants.TabPageIndex.ImageTab Then
             Return "c_imagesettingstab.html"
-        ElseIf SetupTabControl.SelectedIndex = 3 Then
+        ElseIf SetupTabControl.SelectedIndex = Constants.TabPageIndex.GeneralTab Then
             Return CStr(IIf(chkSkipFirstPage.Checked, "c_skipfirstpagebehavior.html", "c_generalsettingstab.html"))
         Else
             Return GetDefaultHelpId()
