@@ -219,8 +219,8 @@ Public Class BackendForm
         End Set
     End Property
 
-    Public Sub EnableAppyButton()
-        Call m_oSetupForm.EnableAppyButton()
+    Public Sub EnableApplyButton()
+        Call m_oSetupForm.EnableApplyButton()
     End Sub
 
     Public Function CheckForUnusedIndexFields() As Boolean

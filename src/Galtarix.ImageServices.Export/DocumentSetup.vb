@@ -84,7 +84,7 @@ Public Class DocumentSetup
 
         'new class, init the tap list and update the fields on disk
         InitDocumentTAPLinks()
-        m_oBackend.EnableAppyButton()
+        m_oBackend.EnableApplyButton()
 
     End Sub
 

@@ -97,7 +97,7 @@ Public Class SetupForm
         End If
     End Sub
 
-    Private Sub cboDocumentContentType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cboDocumentClass.DropDownClosed, cboDocumentClass.SelectionChangeCommitted
+    Private Sub cboDocumentClass_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cboDocumentClass.DropDownClosed, cboDocumentClass.SelectionChangeCommitted
         ' Calls raised while SetDocumentClass runs are ignored. DropDownClosed and
         ' SelectionChangeCommitted can each still run it one after the other.
         If Not m_bIsChanging Then
@@ -148,27 +148,27 @@ Public Class SetupForm
     End Sub
 
     Private Sub documentTAPLinks_RowTextChanged(ByVal row As Galtarix.TAPCommon.TAPControls.TAPLinksRow) Handles tplDocument.RowTextChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     Private Sub imageTypeCombobox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboImageSetting.SelectedIndexChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     Private Sub chkOCR_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     ''' <summary>
     ''' Every edit handler routes here. The dirty flag is cleared only by a successful Apply.
     ''' </summary>
-    Public Sub EnableAppyButton()
+    Public Sub EnableApplyButton()
         m_oSetup.IsDirty = True
         SetApplyButtonState()
     End Sub
 
     Private Sub chkSkipFirstPage_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSkipFirstPage.CheckedChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHelp.Click
@@ -204,7 +204,7 @@ Public Class SetupForm
                 .Description = My.Resources.SelectReleaseWorkingFolder
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     txtWorkingFolder.Text = .SelectedPath
-                    EnableAppyButton()
+                    EnableApplyButton()
                 End If
             End With
         End Using
@@ -216,15 +216,15 @@ Public Class SetupForm
     End Sub
 
     Private Sub txtConnectorName_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtConnectorName.TextChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     Private Sub kvbFolderName_KCValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles kvbFolderName.KCValueChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
     Private Sub txtWorkingFolder_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtWorkingFolder.TextChanged
-        EnableAppyButton()
+        EnableApplyButton()
     End Sub
 
 End Class

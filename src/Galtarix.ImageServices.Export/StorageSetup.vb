@@ -65,13 +65,13 @@ Public Class StorageSetup
             If (String.IsNullOrEmpty(m_oBackend.FolderName) OrElse
                 m_oBackend.ShowQuestion(My.Resources.UncheckExportToFolder)) Then
                 m_oBackend.IsReleaseToFolder = False
-                m_oBackend.EnableAppyButton()
+                m_oBackend.EnableApplyButton()
             Else
                 m_oBackend.IsReleaseToFolder = True
             End If
         Else
             m_oBackend.IsReleaseToFolder = True
-            m_oBackend.EnableAppyButton()
+            m_oBackend.EnableApplyButton()
         End If
 
         m_bIsChanging = False
