@@ -253,7 +253,7 @@ Public Class BackendForm
             moreItems = True
         End If
 
-        Dim message As String = indexFields.Aggregate(String.Empty, Function(current1, s) current1 & vbTab & s & vbCrLf)
+        Dim message As String = indexFields.Aggregate(String.Empty, Function(current, s) current & vbTab & s & vbCrLf)
 
         ' An empty message means no field is unused, so no dialog is shown.
         If (Not String.IsNullOrEmpty(message)) Then
@@ -293,7 +293,7 @@ Public Class BackendForm
             moreItems = True
         End If
 
-        Dim message As String = batchFields.Aggregate(String.Empty, Function(current1, s) current1 + (vbTab + s + vbCrLf))
+        Dim message As String = batchFields.Aggregate(String.Empty, Function(current, s) current + (vbTab + s + vbCrLf))
 
         If (Not String.IsNullOrEmpty(message)) Then
             Return ShowQuestion(My.Resources.ResMsgBatchFieldNotBeingUsed & vbCrLf & message & IIf(moreItems, vbTab & My.Resources.AndMore & vbCrLf, String.Empty) & My.Resources.ResMsgAskSaveSetting)

@@ -92,9 +92,9 @@ Public Class DocumentSetup
     ''' Clears every existing row first, then adds one empty row per property, so earlier mappings
     ''' are dropped.
     ''' </summary>
-    Private Sub AddAttributesToTAPLinks(ByVal contentType As BackendObjectClass)
+    Private Sub AddAttributesToTAPLinks(ByVal documentClass As BackendObjectClass)
         Dim documentAttributes = _
-            (From attribute In m_oConnector.GetDocumentPropertyClass(contentType.Name)
+            (From attribute In m_oConnector.GetDocumentPropertyClass(documentClass.Name)
             Select New QuavoZaDestination With _
             {.ID = attribute.Name, _
             .Type = attribute.TypeID, _
@@ -102,8 +102,8 @@ Public Class DocumentSetup
             .Required = attribute.IsRequired}).AsEnumerable
 
         m_oBackend.RemoveAllDocumentTapLink()
-        For Each docmentAttribute As QuavoZaDestination In documentAttributes
-            m_oBackend.AddEmptyDocumentLinkRow(docmentAttribute)
+        For Each documentAttribute As QuavoZaDestination In documentAttributes
+            m_oBackend.AddEmptyDocumentLinkRow(documentAttribute)
         Next
     End Sub
 

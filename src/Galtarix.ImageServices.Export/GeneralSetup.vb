@@ -59,7 +59,7 @@ Public Class GeneralSetup
         m_oBackend.IsSkipFirstPage = m_oSetupData.SkipFirstPage <> 0
 
         'check if user wants to use alter crendentials
-        Dim bool As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_USE_ALTER_CREDENTIALS_DURING_EXPORT)
+        Dim strUseAlterCredentials As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_USE_ALTER_CREDENTIALS_DURING_EXPORT)
 
     End Sub
 

@@ -561,7 +561,7 @@ Public Class Release
         Select Case (GeneralUtil.GetDocumentType(eImageType))
 
             Case TAPConstants.DocumentStructure.TIFF_PDF
-                Dim tIFFAddedToDocumentParts As Boolean
+                Dim bTiffAddedToDocumentParts As Boolean
                 Dim strFullPath As String = String.Empty
                 m_bIsMultiDoc = True
                 releaseDataNet.CopyGaltarixPDFFileToPath(strTempWorkingDirectory)
@@ -569,7 +569,7 @@ Public Class Release
                 ' example, ID 255 gives 000000FF plus the image extension.
                 strFullPath = strTempWorkingDirectory & "\" & PadFileName(Hex(releaseDataNet.UniqueDocumentID)) & "." & GeneralUtil.GetImageExtension(eImageType)
 
-                tIFFAddedToDocumentParts = False
+                bTiffAddedToDocumentParts = False
                 If Not File.Exists(strFullPath) Then
                     ' A missing PDF is accepted only when there are files and none of them is an
                     ' image. In every other case it throws.
@@ -595,24 +595,24 @@ Public Class Release
             ' All images become a single part whose source is the released directory. Each
             ' electronic file becomes its own part.
             Case TAPConstants.DocumentStructure.TIFF_MULTIFILE
-                Dim tIFFAddedToDocumentParts As Boolean
+                Dim bTiffAddedToDocumentParts As Boolean
                 m_bIsMultiDoc = True
                 ' Copy image and non image files from KTM workspace to specified folder
                 releaseDataNet.ImageFiles.Copy(strTempWorkingDirectory, eImageType)
                 strFilePath = releaseDataNet.ImageFiles.ReleasedDirectory
-                tIFFAddedToDocumentParts = False
+                bTiffAddedToDocumentParts = False
                 For nForm = 1 To releaseDataNet.ImageFiles.Count
                     If Not String.IsNullOrEmpty(releaseDataNet.ImageFiles(nForm).NonImageFileExtension) Then
                         strFileExtension = releaseDataNet.ImageFiles(nForm).NonImageFileExtension
                         GetFileNameOfEDocumentByIndex(releaseDataNet, nForm, strFileExtension, strFileNameEDocument, strFilePath)
                         AddOneDocumentPart(backendDocument, False, strFileNameEDocument, strFilePath)
                     Else
-                        If Not tIFFAddedToDocumentParts Then
+                        If Not bTiffAddedToDocumentParts Then
                             ' Reset because the call above overwrites strFilePath ByRef with an
                             ' electronic-file path.
                             strFilePath = releaseDataNet.ImageFiles.ReleasedDirectory
                             AddOneDocumentPart(backendDocument, True, String.Empty, strFilePath)
-                            tIFFAddedToDocumentParts = True
+                            bTiffAddedToDocumentParts = True
                         End If
                     End If
                 Next
@@ -742,19 +742,19 @@ Public Class Release
     ''' True when at least one entry has no electronic-file extension. False for an empty list.
     ''' </summary>
     Private Function DocumentContainsImages(ByVal releaseDataNet As TAPLib.IReleaseDataNet) As Boolean
-        Dim nCounterNonImageRecords As Integer
-        Dim bDeleteTiffFile As Boolean
+        Dim nCounter As Integer
+        Dim bContainsImages As Boolean
 
-        bDeleteTiffFile = False
+        bContainsImages = False
 
-        For nCounterNonImageRecords = 1 To releaseDataNet.ImageFiles.Count()
-            If (String.IsNullOrEmpty(releaseDataNet.ImageFiles(nCounterNonImageRecords).NonImageFileExtension)) Then
-                bDeleteTiffFile = True
+        For nCounter = 1 To releaseDataNet.ImageFiles.Count()
+            If (String.IsNullOrEmpty(releaseDataNet.ImageFiles(nCounter).NonImageFileExtension)) Then
+                bContainsImages = True
                 Exit For
             End If
-        Next nCounterNonImageRecords
+        Next nCounter
 
-        Return bDeleteTiffFile
+        Return bContainsImages
     End Function
 
     Private Sub Class_Finalize()

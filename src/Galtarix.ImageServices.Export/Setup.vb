@@ -398,7 +398,7 @@ Public Class Setup
     ''' </summary>
     ''' <returns>True for success or the False otherwise.</returns>
     Friend Function VerifySetupData() As Boolean
-        Dim ucurrentTabIndex As Constants.TabPageIndex
+        Dim eCurrentTabIndex As Constants.TabPageIndex
 
         ' Sections are checked in tab order, and the first failure stops the rest. Each caught
         ' exception selects its tab and control before the message. Any other exception type
@@ -407,11 +407,11 @@ Public Class Setup
 
             m_oStorageSetup.VerifyData()
 
-            ucurrentTabIndex = Constants.TabPageIndex.DocumentTab
+            eCurrentTabIndex = Constants.TabPageIndex.DocumentTab
 
             m_oDocumentSetup.VerifyData()
 
-            ucurrentTabIndex = Constants.TabPageIndex.ImageTab
+            eCurrentTabIndex = Constants.TabPageIndex.ImageTab
 
             m_oImageSetup.VerifyData()
 
