@@ -83,8 +83,7 @@ Public Class GeneralSetup
                     Directory.CreateDirectory(m_oBackend.WorkingFolder)
                     ' The full path replaces the entry, so a relative input is stored as an
                     ' absolute path resolved against the current directory.
-                    Dim FullPathName As String = Path.GetFullPath(m_oBackend.WorkingFolder)
-                    m_oBackend.WorkingFolder = FullPathName
+                    m_oBackend.WorkingFolder = Path.GetFullPath(m_oBackend.WorkingFolder)
                 Catch ex As Exception
                     strMessage = String.Format(My.Resources.InvalidPath, m_oBackend.WorkingFolder)
                     Throw New ReleaseWorkingFolderInvalidException(strMessage)

@@ -52,15 +52,15 @@ Public Class LoginForm
             ' The change prompts run only when editing an existing script at setup time.
             If Not (m_bNewReleaseScript) And Not (m_bIsReleaseTime) Then
                 If (DifferentDomain()) Then
-                    Dim bDomainResult As Short = _
-                          CShort(MessageBox.Show(My.Resources.ChangeLibrary, _
+                    Dim domainResult As DialogResult = _
+                          MessageBox.Show(My.Resources.ChangeLibrary, _
                           My.Resources.ReleaseScriptName, _
                           MessageBoxButtons.YesNo, _
-                          MessageBoxIcon.Information))
+                          MessageBoxIcon.Information)
 
                     ' Declining keeps the links and leaves the dialog open with focus on the
                     ' library list.
-                    If bDomainResult = DialogResult.No Then
+                    If domainResult = DialogResult.No Then
                         cboDomain.Focus()
                         m_oSetup.BreakLinks = False
                         Exit Sub
@@ -70,13 +70,13 @@ Public Class LoginForm
                     End If
                 End If
                 If (DifferentUser()) Then
-                    Dim bDomainResult As Short = _
-                         CShort(MessageBox.Show(My.Resources.LoggingDiffUser, _
+                    Dim userResult As DialogResult = _
+                         MessageBox.Show(My.Resources.LoggingDiffUser, _
                          My.Resources.ReleaseScriptName, _
                          MessageBoxButtons.YesNo, _
-                         MessageBoxIcon.Information))
+                         MessageBoxIcon.Information)
 
-                    If bDomainResult = DialogResult.No Then
+                    If userResult = DialogResult.No Then
                         SetFocusToTextbox(txtUsername)
                         ' As with the library prompt, declining leaves the dialog open with focus
                         ' on the user name.

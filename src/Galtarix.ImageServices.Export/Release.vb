@@ -254,7 +254,7 @@ Public Class Release
 		Return True
 	End Function
 
-	Private Function GetDocumentClassAndProperty(ByVal strDocClassName As Object) As IBackendObjectClass
+	Private Function GetDocumentClassAndProperty(ByVal strDocClassName As String) As IBackendObjectClass
 		Dim classDocObjectClass As IBackendObjectClass
 
 		' The True list is searched first. A class found only in the False list is treated below
@@ -271,13 +271,13 @@ Public Class Release
 			' message.
 			If classDocObjectClass Is Nothing Then
 				Dim msg = String.Format(My.Resources.DocObjectClassNotFound, strDocClassName)
-				Throw New ClassNotFoundException(msg, CType(strDocClassName, String), String.Empty)
+				Throw New ClassNotFoundException(msg, strDocClassName, String.Empty)
 
 			Else
 				' We have a a Document Class object but "writeable" is false because it does not allow writing to it
 				' so throw a new exception 
 				Dim msg = String.Format(My.Resources.DocObjectClassNotFound, strDocClassName)
-				Throw New DocumentClassAccessDeniedException(msg, CType(strDocClassName, String), String.Empty)
+				Throw New DocumentClassAccessDeniedException(msg, strDocClassName, String.Empty)
 			End If
 
 		End If
@@ -466,8 +466,7 @@ Public Class Release
 
 			' Permission errors get a message naming the user. All other errors pass on their own
 			' message.
-			Dim IsUnauthorizedAccessException = TypeOf exc Is UnauthorizedAccessException
-			If IsUnauthorizedAccessException Then
+			If TypeOf exc Is UnauthorizedAccessException Then
 				strUserMessage = String.Format(My.Resources.FolderInsufficientUserPerms, m_oLogin.Username)
 			Else
 				strUserMessage = exc.Message

@@ -27,7 +27,7 @@ Public Class StorageSetup
 
         ' The folder name is read from the first link with destination "1", which is the
         ' destination Save writes.
-        Dim link As ILink = CType(m_oSetupData.Links, IEnumerable(Of ILink)).Where(Function(l) l.Destination = Constants.CP_FOLDER).Select(Function(l) l).FirstOrDefault()
+        Dim link As ILink = m_oSetupData.Links.Where(Function(l) l.Destination = Constants.CP_FOLDER).Select(Function(l) l).FirstOrDefault()
 
         ' An absent link or empty source leaves the backend's current folder name unchanged.
         If link IsNot Nothing AndAlso Not String.IsNullOrEmpty(link.Source) Then
