@@ -127,7 +127,7 @@ Public Class LoginForm
         Return (False)
     End Function
 
-    Private Sub frmLogin_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+    Private Sub LoginForm_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         ' Focus goes to the password when a user name is already filled in.
         If (Len(Trim(txtUsername.Text)) = 0) Then
             txtUsername.Focus()

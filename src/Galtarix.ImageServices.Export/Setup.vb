@@ -202,8 +202,8 @@ Public Class Setup
 
             ' Restores the pending flag from a cancelled earlier session, so SaveSetupData still
             ' runs the unused field checks.
-            Dim check_dirty As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY)
-            If ((m_bIndexDeleteDirty = False) AndAlso (check_dirty = Constants.TAP_TRUE)) Then
+            Dim strActionEventDirty As String = CustomPropsUtil.ReadCustomProperty(m_oSetupData.CustomProperties, Constants.CP_ACTIONEVENT_DIRTY)
+            If ((m_bIndexDeleteDirty = False) AndAlso (strActionEventDirty = Constants.TAP_TRUE)) Then
                 m_bIndexDeleteDirty = True
             End If
 
