@@ -390,7 +390,7 @@ Public Class Release
 			m_oConnector.ReleaseDocument(backendDocument, Nothing, strDocClassName, bIsMultiDoc)
 		End If
 
-		' Always returns 0; storage failures reach the caller as exceptions.
+		' Always returns KFX_REL_SUCCESS; storage failures reach the caller as exceptions.
 		Return ReleaseLib.KfxReturnValue.KFX_REL_SUCCESS
 	End Function
 

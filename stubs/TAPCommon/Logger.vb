@@ -54,11 +54,6 @@ Namespace TAPLib
             Write(message, "[" & severity.ToString() & "] ", showMessage, level)
         End Sub
 
-        ''' <summary>As the Severity overload; 0 is Severity.Error.</summary>
-        Public Shared Sub Log(message As String, severity As Integer, showMessage As Boolean, level As TraceLevel)
-            Log(message, CType(severity, Severity), showMessage, level)
-        End Sub
-
         ''' <summary>Writes the line; with showMessage it also shows the message in a message box.</summary>
         Private Shared Sub Write(message As String, severity As String, showMessage As Boolean, level As TraceLevel)
             Dim line As String = String.Format("{0:yyyy-MM-dd HH:mm:ss.fff} {1} {2}[{3}] {4}", Date.Now, level, severity, s_scriptName, message)
