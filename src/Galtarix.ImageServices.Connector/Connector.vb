@@ -9,7 +9,7 @@ Public Class Connector
     Implements Galtarix.ImageServices.ConnectorInterface.IConnector
     Private Shared m_oThisInstance As Galtarix.ImageServices.ConnectorInterface.IConnector
     Private m_oNeighborhood As Neighborhood
-    Private m_oGoLibrary As Library
+    Private m_oLibrary As Library
     Private m_oClasses As ObjectSet
     Private m_oCacheFolder As Folder
     ''' <summary>
@@ -99,10 +99,10 @@ Public Class Connector
     ''' </summary>
     Public Sub Disconnect(Optional ByVal islogout As Boolean = False) Implements Galtarix.ImageServices.ConnectorInterface.IConnector.Disconnect
         ' The order of releasing COM components of QuavoZa is very importance.
-        If (m_oGoLibrary IsNot Nothing) Then
+        If (m_oLibrary IsNot Nothing) Then
             Try
                 If (islogout = True) Then
-                    m_oGoLibrary.Logoff()
+                    m_oLibrary.Logoff()
                 End If
             Catch
             End Try
@@ -125,10 +125,10 @@ Public Class Connector
             End Try
         End If
 
-        If Not m_oGoLibrary Is Nothing Then
+        If Not m_oLibrary Is Nothing Then
             Try
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_oGoLibrary)
-                m_oGoLibrary = Nothing
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_oLibrary)
+                m_oLibrary = Nothing
             Catch
 
             End Try
@@ -186,7 +186,7 @@ Public Class Connector
                     End If
                     ' This must be assigned before IsGoodLibrary, which reads it and sets it to
                     ' Nothing on failure.
-                    m_oGoLibrary = oLibrary
+                    m_oLibrary = oLibrary
                     If Not bLogin Then
                         Throw New AuthenticationException(My.Resources.RES_ERR_QUAVOZALOGINFAILED, String.Empty, String.Empty)
                     End If
@@ -279,7 +279,7 @@ Public Class Connector
 
     ''' <summary>
     ''' A library is good when its unfiltered document-class listing has at least one entry. On
-    ''' failure the library is released and m_oGoLibrary is cleared.
+    ''' failure the library is released and m_oLibrary is cleared.
     ''' </summary>
     Private Function IsGoodLibrary() As Boolean
         Dim oClasses As ObjectSet = Nothing
@@ -289,14 +289,14 @@ Public Class Connector
 
         'Use ImageServices account to try to get classes. If ok, then good.
         Try
-            oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
+            oClasses = m_oLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
         Catch
             bGoodLibrary = False
         End Try
 
 
         ' oClasses is still Nothing when the listing call threw.
-        If m_oGoLibrary Is Nothing OrElse oClasses Is Nothing OrElse oClasses.Count <= 0 Then getclass_complete = False Else getclass_complete = True
+        If m_oLibrary Is Nothing OrElse oClasses Is Nothing OrElse oClasses.Count <= 0 Then getclass_complete = False Else getclass_complete = True
 
         If getclass_complete Then bGoodLibrary = True
 
@@ -306,9 +306,9 @@ Public Class Connector
         End If
 
         If Not bGoodLibrary Then
-            If Not m_oGoLibrary Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_oGoLibrary)
-                m_oGoLibrary = Nothing
+            If Not m_oLibrary Is Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_oLibrary)
+                m_oLibrary = Nothing
             End If
         End If
 
@@ -380,14 +380,14 @@ Public Class Connector
     ''' sets it to Nothing.
     ''' </summary>
     Private Sub GetClasses(Optional ByVal bFilterClassAllowsInstance As Boolean = False)
-        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
+        If Not m_oLibrary Is Nothing AndAlso m_oLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
             Try
                 If bFilterClassAllowsInstance Then
                     'ClassAllowsInstance should be used when getting values in importprofile window, supposed to return classes that was created in Quavoza.
-                    m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
+                    m_oClasses = m_oLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
                 Else
                     'Normally when user try to contribute file, no one class has been create in Quavoza before. It should be returned class which was just created in ImageServices. 
-                    m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
+                    m_oClasses = m_oLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
 
                 End If
             Catch ex As Exception
@@ -401,7 +401,7 @@ Public Class Connector
     ''' </summary>
     Public Function GetDocumentClasses(Optional ByVal bFilterClassAllowsInstance As Boolean = False) As List(Of IBackendObjectClass) Implements Galtarix.ImageServices.ConnectorInterface.IConnector.GetDocumentClasses
         Dim aClassList As New List(Of Galtarix.ImageServices.ConnectorInterface.IBackendObjectClass)
-        If Not m_oGoLibrary Is Nothing AndAlso m_oGoLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
+        If Not m_oLibrary Is Nothing AndAlso m_oLibrary.GetState(idmLibraryState.idmLibraryLoggedOn) Then
             'Get the classes from getclass.
             GetClasses(bFilterClassAllowsInstance)
             ' A listing that failed leaves m_oClasses Nothing, and the list stays empty.
@@ -533,7 +533,7 @@ Public Class Connector
         If Not oIBackend Is Nothing Then
             ' Update rights are checked only for a folder that already exists. For a new folder, a
             ' failed creation is reported as access denied.
-            If Not m_oGoLibrary.GetState(idmLibraryState.idmLibraryCanAddRootLevelFolders) Then
+            If Not m_oLibrary.GetState(idmLibraryState.idmLibraryCanAddRootLevelFolders) Then
                 'Raise an error
                 Throw New FolderAccessDeniedException(String.Format(My.Resources.RES_ERR_FOLDERACCESSDENIED, folderpath), folderpath, String.Empty)
 
@@ -671,7 +671,7 @@ Public Class Connector
 
         If oIDMFolder Is Nothing Then
             'Find in ImageServices.  Change "/" to "<root folder name here>" if necessary.
-            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", IDMObjects.idmFolderStatus.idmFolderStatusActive)
+            Dim oFolders As ObjectSet = m_oLibrary.FilterFolders("/", IDMObjects.idmFolderStatus.idmFolderStatusActive)
             ' The ObjectSet is indexed from 1.
             For i As Integer = 1 To oFolders.Count
                 oIDMFolder = CType(oFolders(i), IDMObjects.Folder)
@@ -703,7 +703,7 @@ Public Class Connector
 
         If oIDMFolder Is Nothing Then
             'Find in ImageServices
-            Dim oFolders As ObjectSet = m_oGoLibrary.FilterFolders("/", idmFolderStatus.idmFolderStatusActive)
+            Dim oFolders As ObjectSet = m_oLibrary.FilterFolders("/", idmFolderStatus.idmFolderStatusActive)
             For i As Integer = 1 To oFolders.Count
                 oIDMFolder = CType(oFolders(i), IDMObjects.Folder)
                 If folderpath.ToUpper() = oIDMFolder.Name Then
@@ -723,7 +723,7 @@ Public Class Connector
 
     Private Function CreateFolder(folderpath As String) As Galtarix.ImageServices.ConnectorInterface.IBackendFolder
         Dim oIDMFolder As IDMObjects.Folder
-        oIDMFolder = CType(m_oGoLibrary.CreateObject(idmObjectType.idmObjTypeFolder, String.Empty), IDMObjects.Folder)
+        oIDMFolder = CType(m_oLibrary.CreateObject(idmObjectType.idmObjTypeFolder, String.Empty), IDMObjects.Folder)
         ' The name is stored upper-case so the upper-cased lookup in FindFolder and GetIDMFolder
         ' finds it.
         oIDMFolder.Name = folderpath.ToUpper()
@@ -764,7 +764,7 @@ Public Class Connector
 
         ' The document object is created before its class is checked. A class-not-found or
         ' access-denied exception below leaves this object assigned to the ByRef argument.
-        oIDMDocument = DirectCast(m_oGoLibrary.CreateObject(idmObjectType.idmObjTypeDocument, strDocClassValue), Document)
+        oIDMDocument = DirectCast(m_oLibrary.CreateObject(idmObjectType.idmObjTypeDocument, strDocClassValue), Document)
 
         If oIDMDocument Is Nothing Then
             Throw New CreateDocumentException(My.Resources.RES_ERR_QUAVOZADOCFAILEDCREATE, String.Empty, String.Empty)
@@ -775,7 +775,7 @@ Public Class Connector
         Dim ClassDes As IDMObjects.ClassDescription = Nothing
 
         'FilterClassAllowsInstance will return classes that was created in Quavoza.
-        m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
+        m_oClasses = m_oLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAllowsInstance)
         For Each ClassDes In m_oClasses
             If ClassDes.Name = strDocClassValue Then
                 oClass = ClassDes
@@ -788,7 +788,7 @@ Public Class Connector
         Next
         If (oClass Is Nothing) Then
             'FilterClassNone will return classes that was created in Quavoza and it just created in ImageServices. This class might not already exists in Quavoza.
-            m_oClasses = m_oGoLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
+            m_oClasses = m_oLibrary.FilterClassDescriptions(idmObjectType.idmObjTypeDocument, idmLibraryFilterClass.idmFilterClassAll)
             For Each ClassDes In m_oClasses
                 If ClassDes.Name = strDocClassValue Then
                     oClass = ClassDes
@@ -1008,7 +1008,7 @@ Public Class Connector
                 ' The permission check sits inside the Try, so a denied library is retried like
                 ' any other failure. After five attempts it surfaces as ReleaseException, not
                 ' AccessDeniedException.
-                If (m_oGoLibrary.GetState(idmLibraryState.idmLibraryCanAddDocuments) = False) Then
+                If (m_oLibrary.GetState(idmLibraryState.idmLibraryCanAddDocuments) = False) Then
                     Throw New AccessDeniedException(String.Format(My.Resources.RES_ERR_ReleaseInsufficientUserPerms, m_strUserName), String.Empty, String.Empty)
                 Else
                     oDocument.SaveNew(vFilePaths, idmSaveNewOptions.idmDocSaveNewKeep)
